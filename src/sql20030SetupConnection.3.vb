@@ -150,15 +150,13 @@ Partial Public Class sql20030SetupConnection
         Dim sConnString As String = String.Empty
         ' With integrated security, the user name and password fields are left out entirely. For
         ' example, instance "POS01\SQLEXPRESS" and database "POS" give "Data
-        ' Source=POS01\SQLEXPRESS;Initial Catalog=POS;Integrated Security=True;Asynchronous
-        ' Processing = True". In .NET 4.0 SqlClient, Asynchronous Processing=True is required for
-        ' the Begin/End asynchronous command methods.
+        ' Source=POS01\SQLEXPRESS;Initial Catalog=POS;Integrated Security=True".
         If Me.IsIntegratedSecurity Then
-            sConnString = String.Format("Data Source={0};Initial Catalog={1};Integrated Security=True;Asynchronous Processing = True", Me.DatabaseInstanceName, Me.DatabaseName)
+            sConnString = String.Format("Data Source={0};Initial Catalog={1};Integrated Security=True", Me.DatabaseInstanceName, Me.DatabaseName)
         Else
             ' Persist Security Info=True keeps the password in the connection's ConnectionString
             ' after it opens.
-            sConnString = String.Format("Data Source={0};Initial Catalog={1};Persist Security Info=True;User ID={2};Password={3};Asynchronous Processing = True", Me.DatabaseInstanceName, Me.DatabaseName, Me.UserName, Me.Password)
+            sConnString = String.Format("Data Source={0};Initial Catalog={1};Persist Security Info=True;User ID={2};Password={3}", Me.DatabaseInstanceName, Me.DatabaseName, Me.UserName, Me.Password)
         End If
         Return sConnString
     End Function

@@ -229,11 +229,10 @@ Public Class sql20040SetupWizard
         If Me.IsIntegratedSecurity Then
             ' With integrated security, the user name and password are ignored. E.g. .\Smart and
             ' TouchPOS give "Data Source=.\Smart;Initial Catalog=TouchPOS;Integrated
-            ' Security=True;...". Asynchronous Processing=True lets SqlClient's Begin/End methods
-            ' run on this connection.
-            strConnectionString = String.Format("Data Source={0};Initial Catalog={1};Integrated Security=True;Asynchronous Processing = True", Me.DatabaseInstanceName, Me.DatabaseName)
+            ' Security=True".
+            strConnectionString = String.Format("Data Source={0};Initial Catalog={1};Integrated Security=True", Me.DatabaseInstanceName, Me.DatabaseName)
         Else
-            strConnectionString = String.Format("Data Source={0};Initial Catalog={1};Persist Security Info=True;User ID={2};Password={3};Asynchronous Processing = True", Me.DatabaseInstanceName, Me.DatabaseName, Me.UserName, Me.Password)
+            strConnectionString = String.Format("Data Source={0};Initial Catalog={1};Persist Security Info=True;User ID={2};Password={3}", Me.DatabaseInstanceName, Me.DatabaseName, Me.UserName, Me.Password)
         End If
 
         Return strConnectionString
