@@ -130,6 +130,9 @@ Public Class sql00000
                             Exit Sub
                         End If
 
+                        SmartUpdaterInfo.CreateSmartUpdaterTableToDB()
+                        SmartUpdaterInfo.RegisterScript()
+                        SmartUpdaterInfo.RunUpdateScript()
 
                         Me.Show()
                         Me.WindowState = FormWindowState.Minimized
