@@ -131,8 +131,9 @@ Namespace IBankServer
                     aServices.Invoke(lMessage)
                     Console.WriteLine("{0:HH:mm:ss} {1}.{2}", DateTime.Now, lMessage.InterfaceName, lMessage.MessageName)
                 Catch ex As Exception
-                    Console.WriteLine("{0:HH:mm:ss} {1}.{2} failed: {3}", DateTime.Now, lMessage.InterfaceName, lMessage.MessageName, ex.Message)
-                    lMessage.InitializeErrorMessage(ex.Message)
+                    Dim lText As String = Program.ErrorText(ex)
+                    Console.WriteLine("{0:HH:mm:ss} {1}.{2} failed: {3}", DateTime.Now, lMessage.InterfaceName, lMessage.MessageName, lText)
+                    lMessage.InitializeErrorMessage(lText)
                     lStatus = 500
                 End Try
                 Using lBody As New MemoryStream()
@@ -148,6 +149,17 @@ Namespace IBankServer
                 End Try
             End Try
         End Sub
+
+        ''' <summary>SQL Server's own messages for a SQL error (Mono's SqlException.Message repeats them), else the exception's.</summary>
+        Private Function ErrorText(ByVal aException As Exception) As String
+            Dim lSqlException As SqlException = TryCast(aException, SqlException)
+            If lSqlException Is Nothing OrElse lSqlException.Errors.Count = 0 Then Return aException.Message
+            Dim lLines As New List(Of String)
+            For Each lError As SqlError In lSqlException.Errors
+                lLines.Add(lError.Message)
+            Next
+            Return String.Join(Environment.NewLine, lLines)
+        End Function
 
         Private Sub Answer(ByVal aContext As HttpListenerContext, ByVal aStatus As Integer, ByVal aContentType As String, ByVal aBody As Byte())
             aContext.Response.StatusCode = aStatus
