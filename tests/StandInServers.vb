@@ -3,11 +3,12 @@
 ''' with a fresh data folder, and stops them when the run ends.
 ''' </summary>
 Public Class StandInServers
+    Implements IDisposable
+
     Public Const SqlPort As Integer = 14331
     Public Const IBankPort As Integer = 8011
     Public Const SqlLogin As String = "User ID=sa;Password=Smart123"
 
-    Private Shared FStarted As Boolean
     Private Shared FProcesses As New List(Of Process)
 
     Public Shared ReadOnly Property IBankUrl() As String
@@ -26,22 +27,19 @@ Public Class StandInServers
         Return String.Format("Data Source=localhost,{0};Initial Catalog={1};{2}", SqlPort, sDatabase, SqlLogin)
     End Function
 
-    Public Shared Sub EnsureStarted()
-        If FStarted Then Exit Sub
+    Public Sub New()
         Dim Root As String = RepositoryRoot
         Dim DataFolder As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "ibank-test-data-" & Guid.NewGuid().ToString("N"))
         System.IO.Directory.CreateDirectory(DataFolder)
         Start(System.IO.Path.Combine(Root, "stubs", "SqlServer", "bin", "Debug", "net48", "SqlServer.exe"), String.Format("--data ""{0}"" --port {1}", DataFolder, SqlPort), "SqlServer listening")
         Start(System.IO.Path.Combine(Root, "stubs", "IBankServer", "bin", "Debug", "net48", "IBankServer.exe"), String.Format("--port {0} --sqlport {1}", IBankPort, SqlPort), "IBankServer listening")
-        AddHandler AppDomain.CurrentDomain.ProcessExit, AddressOf StopAll
-        AddHandler AppDomain.CurrentDomain.DomainUnload, AddressOf StopAll
-        FStarted = True
     End Sub
 
     Private Shared Sub Start(ByVal sExe As String, ByVal sArguments As String, ByVal sReadyText As String)
         Dim Info As New ProcessStartInfo("mono", String.Format("""{0}"" {1}", sExe, sArguments))
         Info.UseShellExecute = False
         Info.RedirectStandardOutput = True
+        Info.RedirectStandardError = True
         Dim Server As Process = Process.Start(Info)
         FProcesses.Add(Server)
         Dim Line As String = Server.StandardOutput.ReadLine()
@@ -49,10 +47,17 @@ Public Class StandInServers
             Line = Server.StandardOutput.ReadLine()
         Loop
         If Line Is Nothing Then Throw New InvalidOperationException(sExe & " did not start")
-        Server.BeginOutputReadLine()
+        Drain(Server.StandardOutput)
+        Drain(Server.StandardError)
     End Sub
 
-    Private Shared Sub StopAll(ByVal sender As Object, ByVal e As EventArgs)
+    Private Shared Sub Drain(ByVal Reader As System.IO.StreamReader)
+        Dim Drainer As New Threading.Thread(Sub() Reader.ReadToEnd())
+        Drainer.IsBackground = True
+        Drainer.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
         For Each Server As Process In FProcesses
             Try
                 If Not Server.HasExited Then Server.Kill()
@@ -82,4 +87,9 @@ Public Class StandInServers
             End Using
         End Using
     End Sub
+End Class
+
+<CollectionDefinition("Program")>
+Public Class ProgramCollection
+    Implements ICollectionFixture(Of StandInServers)
 End Class
