@@ -8,7 +8,11 @@ Imports System.Reflection
 Public Class SetupTests
 
     Public Shared Function CallPrivate(ByVal Target As Object, ByVal sMethod As String, ByVal ParamArray Arguments() As Object) As Object
-        Return Target.GetType().GetMethod(sMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, Arguments)
+        Dim Owner As Type = Target.GetType()
+        Do While Owner.GetMethod(sMethod, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly) Is Nothing
+            Owner = Owner.BaseType
+        Loop
+        Return Owner.GetMethod(sMethod, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly).Invoke(Target, Arguments)
     End Function
 
     ''' <summary>Runs a button's Click handler, as a click on its wizard page does.</summary>
