@@ -26,8 +26,10 @@ Public Class MainWindowTests
                 Assert.True(Main.Visible)
                 Main.biClose.PerformClick()
                 Assert.False(Main.Visible)
-                SetupTests.ClickHandler(Main, "nfiMain_DoubleClick")
+                SetupTests.ClickHandler(Main, "ShowToolStripMenuItem_Click")
                 Assert.True(Main.Visible)
+                SetupTests.ClickHandler(Main, "nfiMain_DoubleClick")
+                Assert.False(Main.Visible)
             End Using
         End Using
     End Sub
