@@ -32,7 +32,7 @@ Public Class sql40040DownloadUpload
     End Sub
     ''' <summary>
     ''' Setting the next run to now with download-all off queues an update-only run at once. Trigger
-    ''' becomes Manual only when auto-run is checked, otherwise it keeps its loaded value.
+    ''' becomes Manual when auto-run is not checked, so that the tick runs it all the same.
     ''' </summary>
     Private Sub ProcessAllUpdatesNow()
 
@@ -40,7 +40,7 @@ Public Class sql40040DownloadUpload
         With mySql90010SyncPaymentVoucher
             .ProcessIsDownloadAll = False
             .ProcessNextRunTime = Now
-            If mySql90010SyncPaymentVoucher.chkSyncAutoRunEnabled.Checked = True Then
+            If mySql90010SyncPaymentVoucher.chkSyncAutoRunEnabled.Checked = False Then
                 .ProcessTriggerMethod = SmartSyncControl.ProcessTriggerMethodEnum.Manual
             End If
 
@@ -48,7 +48,7 @@ Public Class sql40040DownloadUpload
         With mySql90020SyncSupplier
             .ProcessIsDownloadAll = False
             .ProcessNextRunTime = Now
-            If mySql90020SyncSupplier.chkSyncAutoRunEnabled.Checked = True Then
+            If mySql90020SyncSupplier.chkSyncAutoRunEnabled.Checked = False Then
                 .ProcessTriggerMethod = SmartSyncControl.ProcessTriggerMethodEnum.Manual
             End If
 

@@ -60,6 +60,23 @@ Public Class SyncTests
     End Sub
 
     <Fact>
+    Public Sub ProcessAllUpdatesNowQueuesBothControls()
+        Using Settings As New TemporarySettingsFile()
+            Dim Id As String = RegisteredSocket.Prepare()
+            Using Screen As New sql40040DownloadUpload
+                Screen.Show()
+                SetupTests.ClickHandler(Screen, "btnProcessAllUpdates_Click")
+                Assert.Same(Screen.xtpSyncProcess, Screen.xtabMain.SelectedTabPage)
+                For Each Control As SmartSyncControlBase In New SmartSyncControlBase() {Screen.mySql90010SyncPaymentVoucher, Screen.mySql90020SyncSupplier}
+                    SetupTests.CallPrivate(Control, "tmrMain_Tick", Control, EventArgs.Empty)
+                    Assert.Equal(SmartSyncControl.ProcessStatusEnum.Success, Control.ProcessStatus)
+                Next
+            End Using
+            Assert.Equal(New String() {"Manual", "Manual", "Manual", "Manual"}, RegisteredSocket.Column("Select SyncTriggerMethod From AcClientSocketSQLSyncAsProcessLog Where AcClientSocketSQLID = '" & Id & "'"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AVoucherWhoseLineFailsLeavesNoneOfThatVoucher()
         Using Settings As New TemporarySettingsFile()
             RegisteredSocket.Prepare()
