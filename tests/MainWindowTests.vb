@@ -39,22 +39,11 @@ Public Class MainWindowTests
         Using Settings As New TemporarySettingsFile()
             RegisteredSocket.Prepare()
             Using Main As sql00000 = OpenMainWindow()
-                Dim Opened As Boolean = False
-                Using Closer As New Timer
-                    AddHandler Closer.Tick, Sub()
-                                                Dim Wizard As sql20040SetupWizard = Application.OpenForms.OfType(Of sql20040SetupWizard)().FirstOrDefault()
-                                                If Wizard IsNot Nothing AndAlso Wizard.Visible AndAlso Not Opened Then
-                                                    Opened = True
-                                                    SmartClientEmbeddedDB.Instance.WritePropertyServerRegisterDetail("i-Bank", "http", "localhost", StandInServers.IBankPort.ToString())
-                                                    SmartClientEmbeddedDB.Instance.WritePropertyServerConnectionDetail("i-Bank", "IBANK2", "ADMIN", "admin")
-                                                    Wizard.Close()
-                                                End If
-                                            End Sub
-                    Closer.Interval = 50
-                    Closer.Start()
-                    Main.biSetupConnectivity.PerformClick()
-                End Using
-                Assert.True(Opened)
+                Assert.True(ModalForm.Inspect(Of sql20040SetupWizard)(Sub() Main.biSetupConnectivity.PerformClick(),
+                                                                    Sub(Wizard)
+                                                                        SmartClientEmbeddedDB.Instance.WritePropertyServerRegisterDetail("i-Bank", "http", "localhost", StandInServers.IBankPort.ToString())
+                                                                        SmartClientEmbeddedDB.Instance.WritePropertyServerConnectionDetail("i-Bank", "IBANK2", "ADMIN", "admin")
+                                                                    End Sub))
                 Assert.Equal("IBANK2", Main.txtICenterDatabase.Text)
                 Assert.Equal(String.Format("http://localhost:{0}/bin", StandInServers.IBankPort), SmartConnectionLib.SmartClientChannel.TargetUrl)
             End Using

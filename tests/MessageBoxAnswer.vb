@@ -37,3 +37,27 @@ Public Class MessageBoxAnswer
         Me.FTimer.Dispose()
     End Sub
 End Class
+
+''' <summary>
+''' Runs an action that opens a modal form of type T, hands that form to OnOpen once it shows,
+''' then closes it.
+''' </summary>
+Public Class ModalForm
+    Public Shared Function Inspect(Of T As Form)(ByVal OpenIt As Action, ByVal OnOpen As Action(Of T)) As Boolean
+        Dim Opened As Boolean = False
+        Using Watcher As New Timer
+            AddHandler Watcher.Tick, Sub()
+                                         Dim Modal As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                         If Modal IsNot Nothing AndAlso Modal.Visible AndAlso Not Opened Then
+                                             Opened = True
+                                             OnOpen(Modal)
+                                             Modal.Close()
+                                         End If
+                                     End Sub
+            Watcher.Interval = 50
+            Watcher.Start()
+            OpenIt()
+        End Using
+        Return Opened
+    End Function
+End Class

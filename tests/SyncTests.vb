@@ -107,6 +107,9 @@ Public Class SyncTests
                 Assert.Equal(1, Control.btnProcessState.ImageIndex)
                 Assert.StartsWith("Failed.", Control.ProcessLogDetail)
                 Assert.Contains("ExecuteDataTable Exception", Control.ProcessLog.Text)
+                Dim Shown As String = Nothing
+                Assert.True(ModalForm.Inspect(Of sql20020ProcessLog)(Sub() Control.btnProcessState.PerformClick(), Sub(Dialog) Shown = Dialog.mmLog.Text))
+                Assert.Equal(Control.ProcessLog.Text, Shown)
             End Using
             Assert.Contains("Failed", RegisteredSocket.Column("Select SyncStatus From AcClientSocketSQLSyncAsProcessLog Where AcClientSocketSQLID = '" & Id & "'"))
             Assert.Empty(RegisteredSocket.Column("Select SyncDate From AcClientSocketSQLSyncAs Where AcClientSocketSQLID = '" & Id & "' And SyncDate Is Not Null"))
