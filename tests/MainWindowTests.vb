@@ -115,8 +115,8 @@ Public Class MainWindowTests
                     Assert.Equal(New String() {"Register: Register Client Socket?", String.Format("Register: Register Client Socket ID: {0} succeed.", Id)}, Answer.Messages.ToArray())
                 End Using
                 Assert.Equal(Id, Main.txtAcClientSocketID.EditValue)
-                Assert.Equal(New String() {"Front counter"}, RegisteredSocket.Column("Select AcClientSocketSQLDesc From AcClientSocketSQL Where AcClientSocketSQLID = '" & Id & "'"))
-                Assert.Equal(2, RegisteredSocket.Column("Select AcClientSocketSQLSyncID From AcClientSocketSQLSyncAs Where AcClientSocketSQLID = '" & Id & "'").Length)
+                Assert.Equal(New String() {"Front counter"}, RegisteredSocket.Column("Select AcClientSocketSQLDesc From AcClientSocketSQL Where AcClientSocketSQLID = @ID#s", Id))
+                Assert.Equal(2, RegisteredSocket.Column("Select AcClientSocketSQLSyncID From AcClientSocketSQLSyncAs Where AcClientSocketSQLID = @ID#s", Id).Length)
 
                 SmartLib.CallMDI(Main, "SmartIBankSQLClientSocket.sql40030SocketRegistration")
                 Dim Again As sql40030SocketRegistration = Main.MdiChildren.OfType(Of sql40030SocketRegistration)().Last()

@@ -24,8 +24,16 @@ Public Class RegisteredSocket
         Return Id
     End Function
 
-    ''' <summary>The values of one column of an i-Bank query, sorted.</summary>
-    Public Shared Function Column(ByVal sSql As String) As String()
-        Return StandInServers.Query("IBANK", sSql).Rows.Cast(Of DataRow)().Select(Function(Row) Row(0).ToString()).OrderBy(Function(Value) Value).ToArray()
+    ''' <summary>
+    ''' The values of one column of an i-Bank query, sorted; the query runs through SmartCommand,
+    ''' with the client socket ID as its @ID#s parameter.
+    ''' </summary>
+    Public Shared Function Column(ByVal sSql As String, Optional ByVal sId As String = Nothing) As String()
+        Dim Command As New SmartCommand(sSql)
+        If sId IsNot Nothing Then Command.SetParameter("ID", sId)
+        Dim Errors As New SmartAccErrMsgList
+        Dim Result As DataTable = Command.ExecuteDataTable(Errors)
+        Assert.Equal(String.Empty, Errors.Text)
+        Return Result.Rows.Cast(Of DataRow)().Select(Function(Row) Row(0).ToString()).OrderBy(Function(Value) Value).ToArray()
     End Function
 End Class

@@ -109,13 +109,13 @@ Public Class SetupTests
                     Assert.Equal(New String() {"Register: Register Client Socket?"}, Answer.Messages.ToArray())
                 End Using
                 Assert.Equal(Id, SmartClientEmbeddedDB.Instance.AcClientSocketID)
-                Assert.Equal(2, StandInServers.Query("IBANK", "Select AcClientSocketSQLSyncID From AcClientSocketSQLSyncAs Where AcClientSocketSQLID = '" & Id & "'").Rows.Count)
+                Assert.Equal(2, RegisteredSocket.Column("Select AcClientSocketSQLSyncID From AcClientSocketSQLSyncAs Where AcClientSocketSQLID = @ID#s", Id).Length)
 
                 Using Answer As New MessageBoxAnswer(DialogResult.Yes)
                     CallPrivate(Wizard, "RegisterClientSocket")
                     Assert.Equal(String.Format("Register: Client Socket ID: {0} already exists. Please use another ID.", Id), Answer.Messages(0))
                 End Using
-                Assert.Equal(1, StandInServers.Query("IBANK", "Select 1 From AcClientSocketSQL Where AcClientSocketSQLID = '" & Id & "'").Rows.Count)
+                Assert.Equal(1, RegisteredSocket.Column("Select 1 From AcClientSocketSQL Where AcClientSocketSQLID = @ID#s", Id).Length)
             End Using
         End Using
     End Sub

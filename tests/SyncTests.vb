@@ -23,8 +23,8 @@ Public Class SyncTests
                 Assert.Equal(New String() {"LOCAL", "OVERSEA"}, RegisteredSocket.Column("Select AcSupGroupID From AcSupGroup"))
                 Assert.Equal(3, RegisteredSocket.Column("Select AcTermID From AcTerm").Length)
                 Assert.Equal(Control.pbarMaster.Properties.Maximum, Control.pbarMaster.Position)
-                Assert.NotEmpty(RegisteredSocket.Column("Select SyncDate From AcClientSocketSQLSyncAs Where AcClientSocketSQLID = '" & Id & "' And AcClientSocketSQLSyncID = 'Supplier' And SyncDate Is Not Null"))
-                Assert.Contains("Success", RegisteredSocket.Column("Select SyncStatus From AcClientSocketSQLSyncAsProcessLog Where AcClientSocketSQLID = '" & Id & "'"))
+                Assert.NotEmpty(RegisteredSocket.Column("Select SyncDate From AcClientSocketSQLSyncAs Where AcClientSocketSQLID = @ID#s And AcClientSocketSQLSyncID = 'Supplier' And SyncDate Is Not Null", Id))
+                Assert.Contains("Success", RegisteredSocket.Column("Select SyncStatus From AcClientSocketSQLSyncAsProcessLog Where AcClientSocketSQLID = @ID#s", Id))
 
                 StandInServers.Execute("IBANK", "Delete From AcSupplier")
                 StandInServers.Execute("SMARTBIZ", "Update AcCard Set EditDate = DateAdd(yyyy, 1, GetDate()) Where Code = 'S0002'")
@@ -72,7 +72,7 @@ Public Class SyncTests
                     Assert.Equal(SmartSyncControl.ProcessStatusEnum.Success, Control.ProcessStatus)
                 Next
             End Using
-            Assert.Equal(New String() {"Manual", "Manual", "Manual", "Manual"}, RegisteredSocket.Column("Select SyncTriggerMethod From AcClientSocketSQLSyncAsProcessLog Where AcClientSocketSQLID = '" & Id & "'"))
+            Assert.Equal(New String() {"Manual", "Manual", "Manual", "Manual"}, RegisteredSocket.Column("Select SyncTriggerMethod From AcClientSocketSQLSyncAsProcessLog Where AcClientSocketSQLID = @ID#s", Id))
         End Using
     End Sub
 
@@ -111,8 +111,8 @@ Public Class SyncTests
                 Assert.True(ModalForm.Inspect(Of sql20020ProcessLog)(Sub() Control.btnProcessState.PerformClick(), Sub(Dialog) Shown = Dialog.mmLog.Text))
                 Assert.Equal(Control.ProcessLog.Text, Shown)
             End Using
-            Assert.Contains("Failed", RegisteredSocket.Column("Select SyncStatus From AcClientSocketSQLSyncAsProcessLog Where AcClientSocketSQLID = '" & Id & "'"))
-            Assert.Empty(RegisteredSocket.Column("Select SyncDate From AcClientSocketSQLSyncAs Where AcClientSocketSQLID = '" & Id & "' And SyncDate Is Not Null"))
+            Assert.Contains("Failed", RegisteredSocket.Column("Select SyncStatus From AcClientSocketSQLSyncAsProcessLog Where AcClientSocketSQLID = @ID#s", Id))
+            Assert.Empty(RegisteredSocket.Column("Select SyncDate From AcClientSocketSQLSyncAs Where AcClientSocketSQLID = @ID#s And SyncDate Is Not Null", Id))
         End Using
     End Sub
 
@@ -126,8 +126,8 @@ Public Class SyncTests
                 Control.txtSyncAutoRunInMinute.EditValue = 15
                 SetupTests.CallPrivate(Control, "chkSyncAutoRunEnabled_Click", Control, EventArgs.Empty)
             End Using
-            Assert.Equal(New String() {"Y"}, RegisteredSocket.Column("Select SyncAutoRunEnabled From AcClientSocketSQLSyncAs Where AcClientSocketSQLID = '" & Id & "' And AcClientSocketSQLSyncID = 'Supplier'"))
-            Assert.Equal(New String() {"15"}, RegisteredSocket.Column("Select SyncAutoRunInMinute From AcClientSocketSQLSyncAs Where AcClientSocketSQLID = '" & Id & "' And AcClientSocketSQLSyncID = 'Supplier'"))
+            Assert.Equal(New String() {"Y"}, RegisteredSocket.Column("Select SyncAutoRunEnabled From AcClientSocketSQLSyncAs Where AcClientSocketSQLID = @ID#s And AcClientSocketSQLSyncID = 'Supplier'", Id))
+            Assert.Equal(New String() {"15"}, RegisteredSocket.Column("Select SyncAutoRunInMinute From AcClientSocketSQLSyncAs Where AcClientSocketSQLID = @ID#s And AcClientSocketSQLSyncID = 'Supplier'", Id))
             Using Control As New sql90020SyncSupplier
                 Control.LoadSetting()
                 Assert.True(Control.ProcessAutoRunEnabled)

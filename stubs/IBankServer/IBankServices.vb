@@ -97,16 +97,17 @@ Namespace IBankServer
             Dim lUserInfo As UserInfo = Nothing
             Using lConnection As New SqlConnection(lConnectionString)
                 lConnection.Open()
-                Dim lSQL As String = String.Format("Select UserID, UserPassword From IBankUser Where UserID = N'{0}'", If(lUserID, String.Empty).Replace("'", "''"))
-                Using lCommand As SqlCommand = Me.CreateCommand(lConnection, lSQL), lReader As SqlDataReader = lCommand.ExecuteReader()
-                    If lReader.Read() AndAlso Not lReader.IsDBNull(1) Then
-                        Dim lSecurity As New SmartAccSecurity(SmartAccSecureKey.SmartTripleDesKey, SmartAccSecureKey.SmartTripleDesIV)
-                        If String.Equals(lSecurity.Encrypt(lReader.GetString(1).ToLower()), lPassword, StringComparison.Ordinal) Then
+                Using lCommand As SqlCommand = Me.CreateCommand(lConnection, "Select UserID, UserPassword From IBankUser"), lReader As SqlDataReader = lCommand.ExecuteReader()
+                    Dim lSecurity As New SmartAccSecurity(SmartAccSecureKey.SmartTripleDesKey, SmartAccSecureKey.SmartTripleDesIV)
+                    Do While lUserInfo Is Nothing AndAlso lReader.Read()
+                        ' User names compare without case, as under SQL Server's default collation.
+                        If String.Equals(lReader.GetString(0), If(lUserID, String.Empty), StringComparison.OrdinalIgnoreCase) AndAlso Not lReader.IsDBNull(1) _
+                           AndAlso String.Equals(lSecurity.Encrypt(lReader.GetString(1).ToLower()), lPassword, StringComparison.Ordinal) Then
                             lUserInfo = New UserInfo()
                             lUserInfo.UserID = lReader.GetString(0)
                             lUserInfo.SessionID = Guid.NewGuid().ToString("B").ToUpperInvariant()
                         End If
-                    End If
+                    Loop
                 End Using
             End Using
 
