@@ -49,6 +49,17 @@ Namespace SmartIMSLibrary
             Return "SmartIMSService"
         End Function
 
+        ''' <summary>
+        ''' Sends a call that takes no parameters and returns the message that holds the reply.
+        ''' </summary>
+        Private Function DispatchWithoutParameters(ByVal sMethod As String) As IMessage
+            Dim LMessage As IMessage = Me.__GetMessage()
+            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), sMethod)
+            LMessage.FinalizeMessage()
+            Me.__ClientChannel.Dispatch(LMessage)
+            Return LMessage
+        End Function
+
         Public Overridable Function CustomSQLGetData(ByVal aSQLText As String, ByVal aIncludeSchema As Boolean, ByVal aMaxRecords As Integer) As Binary Implements ISmartIMSService.CustomSQLGetData
             Dim LMessage As IMessage = Me.__GetMessage()
             LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CustomSQLGetData")
@@ -101,10 +112,7 @@ Namespace SmartIMSLibrary
         End Function
 
         Public Overridable Function GetFileList() As TFileInfo() Implements ISmartIMSService.GetFileList
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "GetFileList")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("GetFileList")
             Dim LResult As TFileInfo() = CType(LMessage.Read("Result", GetType(TFileInfo()), StreamingFormat.Default), TFileInfo())
             LMessage.Clear()
             Return LResult
@@ -144,330 +152,231 @@ Namespace SmartIMSLibrary
         End Sub
 
         Public Overridable Function GetSystemVersion() As String Implements ISmartIMSService.GetSystemVersion
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "GetSystemVersion")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("GetSystemVersion")
             Dim LResult As String = LMessage.ReadWideString("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckProductIsActivate() As Boolean Implements ISmartIMSService.CheckProductIsActivate
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckProductIsActivate")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckProductIsActivate")
             Dim LResult As Boolean = LMessage.ReadBoolean("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckProductRegisteredToCompanyName() As String Implements ISmartIMSService.CheckProductRegisteredToCompanyName
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckProductRegisteredToCompanyName")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckProductRegisteredToCompanyName")
             Dim LResult As String = LMessage.ReadWideString("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckProductRegisteredToCompanyROC() As String Implements ISmartIMSService.CheckProductRegisteredToCompanyROC
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckProductRegisteredToCompanyROC")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckProductRegisteredToCompanyROC")
             Dim LResult As String = LMessage.ReadWideString("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckProductSerialKey() As String Implements ISmartIMSService.CheckProductSerialKey
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckProductSerialKey")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckProductSerialKey")
             Dim LResult As String = LMessage.ReadWideString("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckProductActivationDate() As DateTime Implements ISmartIMSService.CheckProductActivationDate
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckProductActivationDate")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckProductActivationDate")
             Dim LResult As DateTime = LMessage.ReadDateTime("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckProductExpiryDate() As DateTime Implements ISmartIMSService.CheckProductExpiryDate
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckProductExpiryDate")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckProductExpiryDate")
             Dim LResult As DateTime = LMessage.ReadDateTime("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckProductIsExpired() As Boolean Implements ISmartIMSService.CheckProductIsExpired
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckProductIsExpired")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckProductIsExpired")
             Dim LResult As Boolean = LMessage.ReadBoolean("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckProductLicenseType() As String Implements ISmartIMSService.CheckProductLicenseType
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckProductLicenseType")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckProductLicenseType")
             Dim LResult As String = LMessage.ReadWideString("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckProductLicenseUserCount() As Integer Implements ISmartIMSService.CheckProductLicenseUserCount
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckProductLicenseUserCount")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckProductLicenseUserCount")
             Dim LResult As Integer = LMessage.ReadInt32("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckProductAllow_Business_Intelligence() As Boolean Implements ISmartIMSService.CheckProductAllow_Business_Intelligence
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckProductAllow_Business_Intelligence")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckProductAllow_Business_Intelligence")
             Dim LResult As Boolean = LMessage.ReadBoolean("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckProductAllow_Promotion() As Boolean Implements ISmartIMSService.CheckProductAllow_Promotion
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckProductAllow_Promotion")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckProductAllow_Promotion")
             Dim LResult As Boolean = LMessage.ReadBoolean("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckProductIsBlock() As Boolean Implements ISmartIMSService.CheckProductIsBlock
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckProductIsBlock")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckProductIsBlock")
             Dim LResult As Boolean = LMessage.ReadBoolean("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckProductBlockFromDate() As DateTime Implements ISmartIMSService.CheckProductBlockFromDate
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckProductBlockFromDate")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckProductBlockFromDate")
             Dim LResult As DateTime = LMessage.ReadDateTime("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckProductBlockMessage() As String Implements ISmartIMSService.CheckProductBlockMessage
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckProductBlockMessage")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckProductBlockMessage")
             Dim LResult As String = LMessage.ReadWideString("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckCoverIsSubscribe() As Boolean Implements ISmartIMSService.CheckCoverIsSubscribe
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckCoverIsSubscribe")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckCoverIsSubscribe")
             Dim LResult As Boolean = LMessage.ReadBoolean("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckCoverSerialKey() As String Implements ISmartIMSService.CheckCoverSerialKey
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckCoverSerialKey")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckCoverSerialKey")
             Dim LResult As String = LMessage.ReadWideString("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckCoverActivateDate() As DateTime Implements ISmartIMSService.CheckCoverActivateDate
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckCoverActivateDate")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckCoverActivateDate")
             Dim LResult As DateTime = LMessage.ReadDateTime("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckCoverExpiryDate() As DateTime Implements ISmartIMSService.CheckCoverExpiryDate
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckCoverExpiryDate")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckCoverExpiryDate")
             Dim LResult As DateTime = LMessage.ReadDateTime("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckCoverDaysToExpire() As Integer Implements ISmartIMSService.CheckCoverDaysToExpire
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckCoverDaysToExpire")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckCoverDaysToExpire")
             Dim LResult As Integer = LMessage.ReadInt32("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckCoverYearVersion() As Integer Implements ISmartIMSService.CheckCoverYearVersion
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckCoverYearVersion")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckCoverYearVersion")
             Dim LResult As Integer = LMessage.ReadInt32("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckServiceProviderName() As String Implements ISmartIMSService.CheckServiceProviderName
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckServiceProviderName")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckServiceProviderName")
             Dim LResult As String = LMessage.ReadWideString("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckServiceProviderContactPerson() As String Implements ISmartIMSService.CheckServiceProviderContactPerson
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckServiceProviderContactPerson")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckServiceProviderContactPerson")
             Dim LResult As String = LMessage.ReadWideString("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckServiceProviderTelephone() As String Implements ISmartIMSService.CheckServiceProviderTelephone
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckServiceProviderTelephone")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckServiceProviderTelephone")
             Dim LResult As String = LMessage.ReadWideString("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckServiceProviderFax() As String Implements ISmartIMSService.CheckServiceProviderFax
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckServiceProviderFax")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckServiceProviderFax")
             Dim LResult As String = LMessage.ReadWideString("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckServiceProviderEmail() As String Implements ISmartIMSService.CheckServiceProviderEmail
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckServiceProviderEmail")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckServiceProviderEmail")
             Dim LResult As String = LMessage.ReadWideString("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckServiceProviderWebSite() As String Implements ISmartIMSService.CheckServiceProviderWebSite
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckServiceProviderWebSite")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckServiceProviderWebSite")
             Dim LResult As String = LMessage.ReadWideString("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckSmartAccWebSite() As String Implements ISmartIMSService.CheckSmartAccWebSite
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckSmartAccWebSite")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckSmartAccWebSite")
             Dim LResult As String = LMessage.ReadWideString("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckCoverDateIsValid() As Boolean Implements ISmartIMSService.CheckCoverDateIsValid
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckCoverDateIsValid")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckCoverDateIsValid")
             Dim LResult As Boolean = LMessage.ReadBoolean("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckLicense() As Integer Implements ISmartIMSService.CheckLicense
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckLicense")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckLicense")
             Dim LResult As Integer = LMessage.ReadInt32("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckLicenseUserCount() As Integer Implements ISmartIMSService.CheckLicenseUserCount
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckLicenseUserCount")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckLicenseUserCount")
             Dim LResult As Integer = LMessage.ReadInt32("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function CheckLicenseExpiryDate() As DateTime Implements ISmartIMSService.CheckLicenseExpiryDate
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "CheckLicenseExpiryDate")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("CheckLicenseExpiryDate")
             Dim LResult As DateTime = LMessage.ReadDateTime("Result")
             LMessage.Clear()
             Return LResult
         End Function
 
         Public Overridable Function GetSessionUserList() As TUserInfo() Implements ISmartIMSService.GetSessionUserList
-            Dim LMessage As IMessage = Me.__GetMessage()
-            LMessage.InitializeRequestMessage(Me.__ClientChannel, "SmartIMSLibrary", Me.__GetActiveInterfaceName(), "GetSessionUserList")
-            LMessage.FinalizeMessage()
-            Me.__ClientChannel.Dispatch(LMessage)
+            Dim LMessage As IMessage = Me.DispatchWithoutParameters("GetSessionUserList")
             Dim LResult As TUserInfo() = CType(LMessage.Read("Result", GetType(TUserInfo()), StreamingFormat.Default), TUserInfo())
             LMessage.Clear()
             Return LResult
