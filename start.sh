@@ -4,6 +4,7 @@
 set -e
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
+export FONTCONFIG_FILE="$PWD/fonts.conf"
 dotnet build SmartIBankSQLClientSocket.sln -nologo -v q
 mkdir -p data
 mono stubs/SqlServer/bin/Debug/net48/SqlServer.exe --data data > data/SqlServer.log 2>&1 &

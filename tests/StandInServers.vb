@@ -19,7 +19,14 @@ Public Class StandInServers
 
     Public Shared ReadOnly Property RepositoryRoot() As String
         Get
-            Return System.IO.Path.GetFullPath(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", ".."))
+            Return System.IO.Path.GetFullPath(System.IO.Path.Combine(TestFolder, "..", "..", "..", ".."))
+        End Get
+    End Property
+
+    ''' <summary>The folder the test assembly was built into, wherever the runner itself lives.</summary>
+    Public Shared ReadOnly Property TestFolder() As String
+        Get
+            Return System.IO.Path.GetDirectoryName(GetType(StandInServers).Assembly.Location)
         End Get
     End Property
 

@@ -98,9 +98,11 @@ Public Class SyncTests
     Public Sub AFailedRunEndsFailedWithItsErrorLogged()
         Using Settings As New TemporarySettingsFile()
             Dim Id As String = RegisteredSocket.Prepare()
-            SmartSQLClient.ReInitInstance(StandInServers.ConnectionString("SMARTBIZ").Replace("Smart123", "wrong"))
-            Using Control As New sql90010SyncPaymentVoucher
-                Control.LoadSetting()
+            Using Screen As New sql40040DownloadUpload
+                Screen.Show()
+                Dim Control As SmartSyncControlBase = Screen.mySql90010SyncPaymentVoucher
+                Assert.True(Control.RectangleToScreen(Control.ClientRectangle).Contains(Control.btnProcessState.RectangleToScreen(Control.btnProcessState.ClientRectangle)))
+                SmartSQLClient.ReInitInstance(StandInServers.ConnectionString("SMARTBIZ").Replace("Smart123", "wrong"))
                 RunOnNextTick(Control, "btnUpdate_Click")
                 Assert.Equal(SmartSyncControl.ProcessStatusEnum.Failed, Control.ProcessStatus)
                 Assert.Equal("Process failed.", Control.lblNextProcessTime.Text)

@@ -11,7 +11,7 @@ Public Class TemporarySettingsFile
     Public Sub New()
         Me.FOldFile = SmartClientEmbeddedDB.Instance.DatasetFile
         Me.FFile = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "ibank-test-" & Guid.NewGuid().ToString("N") & ".dat")
-        System.IO.File.Copy(System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SmartIBankSQLClientSocket.dat"), Me.FFile)
+        System.IO.File.Copy(System.IO.Path.Combine(StandInServers.TestFolder, "SmartIBankSQLClientSocket.dat"), Me.FFile)
         SmartClientEmbeddedDB.Instance.DatasetFile = Me.FFile
         SmartClientEmbeddedDB.Instance.RefreshProperty()
     End Sub

@@ -4,12 +4,13 @@
 set -eo pipefail
 cd "$(dirname "$0")/.."
 export MONO_IOMAP=all
+export FONTCONFIG_FILE="$PWD/fonts.conf"
 if [ -z "$DISPLAY" ]; then exec xvfb-run -a -s "-screen 0 1280x1024x24" bash "$0" "$@"; fi
 dotnet build SmartIBankSQLClientSocket.sln -nologo -v q
 PACKAGES=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 set +e
 mono "$PACKAGES/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe" \
-    tests/bin/Debug/net48/SmartIBankSQLClientSocket.Tests.dll -parallel none -noshadow "$@" | tee /tmp/xunit-$$.out
+    tests/bin/Debug/net48/SmartIBankSQLClientSocket.Tests.dll -parallel none -noappdomain "$@" | tee /tmp/xunit-$$.out
 STATUS=${PIPESTATUS[0]}
 set -e
 # The closing line: "N passed, N failed" from the runner's summary.
