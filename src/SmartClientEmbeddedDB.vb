@@ -252,6 +252,23 @@ Public Class SmartClientEmbeddedDB
         Return FInstance
     End Function
 
+    ''' <summary>
+    ''' The passwords, and the connection string that holds one, are kept in the .dat protected for
+    ''' the current user. A value that does not unprotect, such as one written as plain text, is
+    ''' read as it stands.
+    ''' </summary>
+    Private Shared Function ProtectSetting(ByVal sValue As String) As String
+        Return Convert.ToBase64String(System.Security.Cryptography.ProtectedData.Protect(System.Text.Encoding.UTF8.GetBytes(sValue), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser))
+    End Function
+
+    Private Shared Function UnprotectSetting(ByVal sValue As String) As String
+        Try
+            Return System.Text.Encoding.UTF8.GetString(System.Security.Cryptography.ProtectedData.Unprotect(Convert.FromBase64String(sValue), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser))
+        Catch ex As Exception
+            Return sValue
+        End Try
+    End Function
+
     Public Sub RefreshProperty()
         Dim oDS As DataSet = New DataSet
         Try
@@ -260,15 +277,15 @@ Public Class SmartClientEmbeddedDB
                 Me.LastAcServerConnectionName = .Rows(0).Item("LastAcServerConnectionName").ToString
                 Me.IsRememberLastLogin = .Rows(0).Item("RememberLastLogin").ToString.Equals("Y")
                 Me.LastUserName = .Rows(0).Item("LastUserName").ToString
-                Me.LastPassword = .Rows(0).Item("LastPassword").ToString
+                Me.LastPassword = UnprotectSetting(.Rows(0).Item("LastPassword").ToString)
                 Me.LastDatabaseName = .Rows(0).Item("LastDatabaseName").ToString
                 Me.AcClientSocketID = .Rows(0).Item("AcClientSocketID").ToString
                 Me.POSDatabaseInstance = .Rows(0).Item("POSDatabaseInstance").ToString
                 Me.POSDatabaseName = .Rows(0).Item("POSDatabaseName").ToString
                 Me.POSDatabaseUserName = .Rows(0).Item("POSDatabaseUserName").ToString
-                Me.POSDatabasePassword = .Rows(0).Item("POSDatabasePassword").ToString
+                Me.POSDatabasePassword = UnprotectSetting(.Rows(0).Item("POSDatabasePassword").ToString)
                 Me.POSDatabaseIsIntegratedSecurity = .Rows(0).Item("POSDatabaseIsIntegratedSecurity").ToString
-                Me.POSDatabaseConnectionString = .Rows(0).Item("POSDatabaseConnectionString").ToString
+                Me.POSDatabaseConnectionString = UnprotectSetting(.Rows(0).Item("POSDatabaseConnectionString").ToString)
                 Me.POSDatabaseDownloadAll = .Rows(0).Item("POSDatabaseDownloadAll").ToString
                 Me.POSDatabaseAutoSync = .Rows(0).Item("POSDatabaseAutoSync").ToString
                 Me.POSDatabaseAutoSyncInMinute = Convert.ToDouble(.Rows(0).Item("POSDatabaseAutoSyncInMinute"))
@@ -303,7 +320,7 @@ Public Class SmartClientEmbeddedDB
                 .Rows(0).Item("LastDatabaseName") = strLastDatabaseName
                 .Rows(0).Item("RememberLastLogin") = "Y"
                 .Rows(0).Item("LastUserName") = strUserName
-                .Rows(0).Item("LastPassword") = strPassword
+                .Rows(0).Item("LastPassword") = ProtectSetting(strPassword)
             End With
             oDS.AcceptChanges()
             oDS.WriteXml(SmartClientEmbeddedDB.Instance.DatasetFile)
@@ -367,9 +384,9 @@ Public Class SmartClientEmbeddedDB
                 .Rows(0).Item("POSDatabaseInstance") = strDatabaseInstanceName
                 .Rows(0).Item("POSDatabaseName") = strDatabaseName
                 .Rows(0).Item("POSDatabaseUserName") = strUserName
-                .Rows(0).Item("POSDatabasePassword") = strPassword
+                .Rows(0).Item("POSDatabasePassword") = ProtectSetting(strPassword)
                 .Rows(0).Item("POSDatabaseIsIntegratedSecurity") = strIsIntegratedSecurity
-                .Rows(0).Item("POSDatabaseConnectionString") = strConnectionString
+                .Rows(0).Item("POSDatabaseConnectionString") = ProtectSetting(strConnectionString)
             End With
             oDS.AcceptChanges()
             oDS.WriteXml(SmartClientEmbeddedDB.Instance.DatasetFile)

@@ -204,7 +204,7 @@ Public Class SmartCommand
                         dr(0)("value") = String.Format("'{0}'", sValue)
                     Case "n", "N"
                         If sValue = String.Empty OrElse String.Equals(sValue.Trim(), "NULL", StringComparison.OrdinalIgnoreCase) Then
-                            dr(0)("value") = sValue
+                            dr(0)("value") = "NULL"
                         Else
                             Dim tempNumber As Decimal
                             If Not Decimal.TryParse(sValue, System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.InvariantCulture, tempNumber) Then
@@ -239,7 +239,7 @@ Public Class SmartCommand
 
         Catch ex As Exception
             MessageBox.Show("Exception with message: " + ex.Message(), "Command Error ", MessageBoxButtons.OK, MessageBoxIcon.Error)
-
+            Throw
         End Try
 
     End Sub
@@ -319,7 +319,7 @@ Public Class SmartCommand
                     Case "s", "S"
                         dr(0)("value") = String.Format("'{0}'", ParamValue)
                     Case "n", "N"
-                        dr(0)("value") = ParamValue
+                        dr(0)("value") = ParamValue.ToString(System.Globalization.CultureInfo.InvariantCulture)
                     Case "d", "D"
                         dr(0)("value") = String.Format("'{0}'", ParamValue.ToString("yyyy-MM-dd"))
 

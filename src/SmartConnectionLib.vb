@@ -203,6 +203,9 @@ Public Class SmartConnectionLib
             With FSmartClientChannel
                 .TargetUrl = sTargetURL
             End With
+            FInstance.ServerURL = sTargetURL
+            FInstance.ServiceName = sServiceName
+            FInstance.FSmartRemoteService.ServiceName = sServiceName
         End If
         Return FInstance
 

@@ -293,14 +293,15 @@ Public Class SmartUpdaterInfo
                         ' sent.
                         If sSql.ToString <> String.Empty Then
                             Try
-                                ' Each batch replaces ICenterErrMsgList with the list it returns,
-                                ' so the status written below follows the list from the last batch
-                                ' run.
-                                ICenterErrMsgList = SmartSQLClient.Instance.ExecuteNonQuery(sSql)
+                                ' Each batch's errors are added to ICenterErrMsgList, so the status
+                                ' written below counts every batch run.
+                                Dim BatchErrMsgList As SmartAccErrMsgList = SmartSQLClient.Instance.ExecuteNonQuery(sSql)
+                                If BatchErrMsgList.Count > 0 Then ICenterErrMsgList.Add(BatchErrMsgList.Text)
                             Catch ex As Exception
                                 ErrDetails = True
-                                ' A thrown exception stops the remaining batches of this file, but
-                                ' the status row is still updated below.
+                                ICenterErrMsgList.Add(ex.Message)
+                                ' A thrown exception stops the remaining batches of this file, and
+                                ' the status row below records it as an error.
                                 Exit For
                             End Try
                         End If
@@ -308,18 +309,20 @@ Public Class SmartUpdaterInfo
 
                     'Update script run status
                     If ICenterErrMsgList.Count = 0 Then
-                        SmartSQLClientCommandObj.SQL = "UPDATE AcICenterSmartSQLSocketUpdate SET IsScriptRun = @IsScriptRun#s, ScriptRunCount = ScriptRunCount + 1, IsScriptRunHasError = @IsScriptRunHasError#s, ScriptRunDate=GetDate(), ErrorLog='' WHERE ProductName = @ProductName#s AND ProductBuild = @ProductBuild#s AND ScriptSeq = @ScriptSeq#s "
+                        SmartSQLClientCommandObj.SQL = "UPDATE AcICenterSmartSQLSocketUpdate SET IsScriptRun = @IsScriptRun#s, ScriptRunCount = ScriptRunCount + 1, IsScriptRunHasError = @IsScriptRunHasError#s, ScriptRunDate=GetDate(), ErrorLog='' WHERE ProductName = @ProductName#s AND ProductVersion = @ProductVersion#s AND ProductBuild = @ProductBuild#s AND ScriptSeq = @ScriptSeq#s "
                         SmartSQLClientCommandObj.SetParameter("IsScriptRun", "Y")
                         SmartSQLClientCommandObj.SetParameter("IsScriptRunHasError", "N")
                         SmartSQLClientCommandObj.SetParameter("ProductName", drScript.Item("ProductName").ToString)
+                        SmartSQLClientCommandObj.SetParameter("ProductVersion", drScript.Item("ProductVersion").ToString)
                         SmartSQLClientCommandObj.SetParameter("ProductBuild", drScript.Item("ProductBuild").ToString)
                         SmartSQLClientCommandObj.SetParameter("ScriptSeq", drScript.Item("ScriptSeq").ToString)
                         SmartSQLClientCommandObj.ExecuteNonQueryCommand(ICenterErrMsgList)
                     Else
-                        SmartSQLClientCommandObj.SQL = "UPDATE AcICenterSmartSQLSocketUpdate SET ScriptRunCount = ScriptRunCount + 1, IsScriptRunHasError = @IsScriptRunHasError#s, ErrorLog = @ErrorLog#s, ScriptRunDate=GetDate() WHERE ProductName = @ProductName#s AND ProductBuild = @ProductBuild#s AND ScriptSeq = @ScriptSeq#s "
+                        SmartSQLClientCommandObj.SQL = "UPDATE AcICenterSmartSQLSocketUpdate SET ScriptRunCount = ScriptRunCount + 1, IsScriptRunHasError = @IsScriptRunHasError#s, ErrorLog = @ErrorLog#s, ScriptRunDate=GetDate() WHERE ProductName = @ProductName#s AND ProductVersion = @ProductVersion#s AND ProductBuild = @ProductBuild#s AND ScriptSeq = @ScriptSeq#s "
                         SmartSQLClientCommandObj.SetParameter("IsScriptRunHasError", "Y")
                         SmartSQLClientCommandObj.SetParameter("ErrorLog", ICenterErrMsgList.Text)
                         SmartSQLClientCommandObj.SetParameter("ProductName", drScript.Item("ProductName").ToString)
+                        SmartSQLClientCommandObj.SetParameter("ProductVersion", drScript.Item("ProductVersion").ToString)
                         SmartSQLClientCommandObj.SetParameter("ProductBuild", drScript.Item("ProductBuild").ToString)
                         SmartSQLClientCommandObj.SetParameter("ScriptSeq", drScript.Item("ScriptSeq").ToString)
                         SmartSQLClientCommandObj.ExecuteNonQueryCommand(ICenterErrMsgList)

@@ -74,6 +74,7 @@ Public Class SmartLib
             Dim fChild As XtraForm = DirectCast(objAssembly.CreateInstance(strFormName, True), XtraForm)
             ' Blocks until the dialog closes.
             fChild.ShowDialog()
+            fChild.Dispose()
         Catch Ex As NullReferenceException
             MessageBox.Show("Invalid Form name.", "Form not found")
         Catch Ex2 As System.Exception

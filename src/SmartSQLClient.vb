@@ -82,11 +82,13 @@ Public Class SmartSQLClient
     End Function
 
     Public Shared Sub ReInitInstance(ByVal strConnectionString As String)
-        ' Callers that kept a reference to the previous instance still use its connection.
+        ' The previous instance's connection is closed; callers reach the new one through Instance.
+        If FInstance IsNot Nothing AndAlso FInstance.SmartSQLClientConnection IsNot Nothing Then FInstance.SmartSQLClientConnection.Dispose()
         FInstance = New SmartSQLClient(strConnectionString)
     End Sub
 
     Public Shared Sub ReInitInstance()
+        If FInstance IsNot Nothing AndAlso FInstance.SmartSQLClientConnection IsNot Nothing Then FInstance.SmartSQLClientConnection.Dispose()
         FInstance = New SmartSQLClient(SmartClientEmbeddedDB.Instance().POSDatabaseConnectionString)
     End Sub
 

@@ -19,6 +19,7 @@ Partial Class SmartSyncControlBase
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(SmartSyncControlBase))
         Me.gcMain = New DevExpress.XtraEditors.GroupControl()
         Me.btnProcessState = New DevExpress.XtraEditors.SimpleButton()
@@ -29,7 +30,7 @@ Partial Class SmartSyncControlBase
         Me.chkSyncAutoRunEnabled = New DevExpress.XtraEditors.CheckEdit()
         Me.lblNextProcessTime = New DevExpress.XtraEditors.LabelControl()
         Me.pbarMaster = New DevExpress.XtraEditors.ProgressBarControl()
-        Me.tmrMain = New System.Windows.Forms.Timer()
+        Me.tmrMain = New System.Windows.Forms.Timer(Me.components)
         CType(Me.gcMain, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.gcMain.SuspendLayout()
         CType(Me.txtSyncAutoRunInMinute.Properties, System.ComponentModel.ISupportInitialize).BeginInit()

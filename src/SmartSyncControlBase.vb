@@ -42,8 +42,7 @@ Public Class SmartSyncControlBase
                     Me.StartProcess()
                     Me.AfterProcess()
                     Me.SetProcessEnd()
-                    ' An exception skips this line, so the old next run time stays in the past and
-                    ' the next tick, a second later, runs the job again.
+                    ' An exception skips this line; the Catch below sets the next run time too.
                     Me.ProcessNextRunTime = Now.AddMinutes(Me.ProcessAutoRunInMinute)
                     ' Any entry in ProcessLog marks the run failed, even if no exception was
                     ' thrown.
@@ -66,6 +65,7 @@ Public Class SmartSyncControlBase
                         Me.ProcessLogDetail = String.Format("Success. Time Elapsed : {0}", Me.ProcessEndTime.Subtract(Me.ProcessStartTime).TotalSeconds.ToString("0.0000 secs"))
                     End If
                 Catch ex As Exception
+                    Me.ProcessNextRunTime = Now.AddMinutes(Me.ProcessAutoRunInMinute)
                     Me.lblNextProcessTime.Text = "Process failed."
                     Me.ProcessLogDetail = String.Format("Failed. {0}{1}", vbCrLf, ex)
                     Me.ProcessLog.Add(ex.ToString)

@@ -9,6 +9,7 @@ Public Class SmartWaitProgress
     Private Shared FInstance As SmartWaitProgress
 
     Private Shared SharedData As New SharedObject
+    Private FMarqueeThread As Thread
 
     Private Class SharedObject
         Public ReadyToHideMarquee As Boolean
@@ -47,12 +48,15 @@ Public Class SmartWaitProgress
             SharedData.ProgressText = String.Empty
             SharedData.ReadyToHideMarquee = True
         End SyncLock
+        ' Waits for that loop to end, so a ProgressShow that follows cannot reset the flag first.
+        If FMarqueeThread IsNot Nothing Then FMarqueeThread.Join()
         Application.DoEvents()
     End Sub
 
     Protected Overridable Sub StartMarqueeThread()
         Dim newThread As New Thread( _
             New ThreadStart(AddressOf ShowMarqueeForm))
+        FMarqueeThread = newThread
         newThread.Start()
     End Sub
 
@@ -80,6 +84,7 @@ Public Class SmartWaitProgress
             End SyncLock
             Application.DoEvents()
         Loop
+        waitForm.Close()
     End Sub
 
 End Class

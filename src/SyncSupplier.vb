@@ -36,7 +36,7 @@ Public Class SyncSupplier
                 ' Cards of Type 'C' are left out, so only other card types sync as suppliers. Rows
                 ' with a null Code are also skipped.
                 sSqlSup.AppendLine("Select Code,Name,Cfg,SupplierTermID,Currency,CardGroup,Address1,Address2,Address3,Address4,Tel1,Tel2,Fax,PostCode,Contact1,Contact2,Email,Homepage,Active,CreateBy,CreateDate,EditBy,EditDate, Type From AcCard Where Code Is Not Null And Type<>'C'")
-                sSqlPayee.AppendLine("Select * From AcPayee")
+                sSqlPayee.AppendLine("Select * From AcPayee Where Code Is Not Null")
             Else
                 sSqlGP.AppendLine("Select * From AcCardGroup Where EditDate > @LastSycnDate#t")
                 sSqlTerm.AppendLine("Select * From AcTerm Where EditDate > @LastSycnDate#t")
@@ -93,7 +93,7 @@ Public Class SyncSupplier
                 Application.DoEvents()
                 Dim cmd As New SmartCommand("exec dbo.pfSycnAcTerm @AcTermID#s, @AcTermDesc#s, @TermDays#n,@CreateBy#s , @CreateDate#t, @EditBy#s, @EditDate#t")
                 cmd.SetParameter("AcTermID", aRow.Item("Code").ToString)
-                cmd.SetParameter("AcTermDesc", aRow.Item("Code").ToString)
+                cmd.SetParameter("AcTermDesc", aRow.Item("Description").ToString)
                 cmd.SetParameter("TermDays", aRow.Item("Days").ToString)
                 cmd.SetParameter("CreateBy", aRow.Item("CreateBy").ToString)
                 cmd.SetParameter("CreateDate", aRow.Item("CreateDate").ToString)
@@ -105,7 +105,7 @@ Public Class SyncSupplier
             'Supplier
             Dim dt As DataTable
             dt = sc.ExecuteDataTable(eRscMaster)
-            pbarMaster.Properties.Maximum = dt.Rows.Count
+            pbarMaster.Properties.Maximum = dtSupGroup.Rows.Count + dtTerm.Rows.Count + dt.Rows.Count
             For Each aRow In dt.Rows
                 pbarMaster.Position += 1
                 Application.DoEvents()
@@ -142,6 +142,7 @@ Public Class SyncSupplier
             'Payee
             Dim dtPayee As DataTable
             dtPayee = scPayer.ExecuteDataTable(eRscMaster)
+            pbarMaster.Properties.Maximum += dtPayee.Rows.Count
             For Each aRow As DataRow In dtPayee.Rows
                 pbarMaster.Position += 1
                 Application.DoEvents()

@@ -326,12 +326,13 @@ Public Class sql20040SetupWizard
         Dim serrList As New SmartAccErrMsgList
 
         Try
-            PerformLogin()
+            If Not PerformLogin() Then Return
 
             Dim cmbSC As New SmartCommand("Select a.AcCompanyID, a.AcCompanyName From AcCompany a")
             cboAcLocation.Properties.DataSource = cmbSC.ExecuteDataTable(serrList)
             cboAcLocation.Properties.DisplayMember = "AcCompanyID"
 
+            If serrList.Count > 0 Then Throw New Exception(serrList.Text)
             RefreshLabelStatus("Company list retrieved. Please choose your desired company for database synchronization.", True)
 
         Catch ex As Exception
@@ -361,8 +362,12 @@ Public Class sql20040SetupWizard
             With cmdGetClientSocketID
                 .SetParameter("AcClientSocketSQLID", Me.txtAcClientSocketID.EditValue.ToString)
                 ds = .ExecuteDataTable(serrList)
-                ' Registration stops here only when the check ran without errors and found a row.
-                ' If the check fails, the error is shown and the register prompt still follows.
+                ' Registration stops here when the check fails, with its error shown, or when it
+                ' found a row.
+                If serrList.Count > 0 Then
+                    MessageBox.Show(serrList.Text, "Check Client Socket ID Is Exists", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
+                End If
                 If serrList.Count = 0 And ds.Rows.Count > 0 Then
                     MessageBox.Show(String.Format("Client Socket ID: {0} already exists. Please use another ID.", Me.txtAcClientSocketID.EditValue), "Register", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Exit Sub
@@ -373,6 +378,7 @@ Public Class sql20040SetupWizard
         Catch ex2 As Exception
             serrList.Add(ex2.ToString)
             MessageBox.Show(serrList.Text, "Check Client Socket ID Is Exists", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
 
 

@@ -16,8 +16,8 @@ Public Class sql40030SocketRegistration
     Private Sub btnSummit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSubmit.Click
 
         'Checking
-        If txtAcClientSocketDesc.Text = String.Empty Then
-            MessageBox.Show("Please input for description of Client Socket ID.", "Register", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+        If Trim(txtAcClientSocketID.Text) = String.Empty Then
+            MessageBox.Show("Please input for Client Socket ID.", "Register", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             txtAcClientSocketID.Focus()
             Return
         End If
@@ -29,6 +29,10 @@ Public Class sql40030SocketRegistration
             With cmdCheck
                 .SetParameter("AcClientSocketSQLID", txtAcClientSocketID.EditValue.ToString())
                 Dim dtResult As DataTable = .ExecuteDataTable(aclsCheckMessages)
+                If aclsCheckMessages.Count > 0 Then
+                    MessageBox.Show(aclsCheckMessages.Text, "Check Client Socket ID Is Exists", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+                    Return
+                End If
                 If dtResult.Rows.Count > 0 Then
                     MessageBox.Show(String.Format("Client Socket ID: {0} already exists. Please use another ID.", txtAcClientSocketID.EditValue), "Register", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Return
@@ -37,6 +41,7 @@ Public Class sql40030SocketRegistration
         Catch ex As Exception
             aclsCheckMessages.Add(ex.ToString)
             MessageBox.Show(aclsCheckMessages.Text, "Check Client Socket ID Is Exists", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+            Return
         End Try
 
         '2.Check ClientSocketSQLDesc
@@ -87,6 +92,10 @@ Public Class sql40030SocketRegistration
 
                     .ExecuteNonQueryCommand(aclsMessages)
                 End With
+                If aclsMessages.Count > 0 Then
+                    MessageBox.Show(String.Format("Register Client Socket ID: {0} failed." & vbCrLf & vbCrLf & "{1}", txtAcClientSocketID.EditValue, aclsMessages.Text), "Register", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Return
+                End If
 
                 ' Passes the new ID back to sql00000 before this form closes.
                 sql00000.txtAcClientSocketID.EditValue = txtAcClientSocketID.EditValue.ToString
@@ -97,7 +106,7 @@ Public Class sql40030SocketRegistration
             Catch ex As Exception
                 aclsMessages.Add(ex.ToString())
                 If aclsMessages.Count > 0 Then
-                    MessageBox.Show(String.Format("Register Client Socket ID: {0} failed." & vbCrLf & vbCrLf & aclsMessages.Text, txtAcClientSocketID.EditValue), "Register", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(String.Format("Register Client Socket ID: {0} failed." & vbCrLf & vbCrLf & "{1}", txtAcClientSocketID.EditValue, aclsMessages.Text), "Register", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             End Try
 

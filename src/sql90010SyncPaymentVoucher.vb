@@ -53,6 +53,8 @@ Public Class sql90010SyncPaymentVoucher
                 .SetParameter("SyncLog", Me.ProcessLog.Text)
                 .ExecuteNonQueryCommand(lmErrMsgList)
             End With
+            ' A failed log call marks the run failed with its error.
+            If lmErrMsgList.Count > 0 Then Me.ProcessLog.Add(lmErrMsgList.Text)
         Catch ex As Exception
             lmErrMsgList.Add(ex.ToString)
             ' ProcessLog now holds this list, with the exception text in place of the sync log.

@@ -58,6 +58,8 @@ Public Class sql90020SyncSupplier
                 .SetParameter("SyncLog", Me.ProcessLog.Text)
                 .ExecuteNonQueryCommand(lmErrMsgList)
             End With
+            ' A failed log call marks the run failed with its error.
+            If lmErrMsgList.Count > 0 Then Me.ProcessLog.Add(lmErrMsgList.Text)
         Catch ex As Exception
             lmErrMsgList.Add(ex.ToString)
 

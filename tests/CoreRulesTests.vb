@@ -15,6 +15,10 @@ Public Class CoreRulesTests
                 .WritePropertyClientSocketRegistrationDetail("SOCK1", "Shop one", "HQ")
                 .WritePropertyPOSSynchronizeDetail("Y", "N", 15)
                 .RefreshProperty()
+                Dim Stored As String = System.IO.File.ReadAllText(.DatasetFile)
+                Assert.DoesNotContain(">admin<", Stored)
+                Assert.DoesNotContain(">pw<", Stored)
+                Assert.DoesNotContain("Data Source", Stored)
                 Assert.Equal(New String() {"i-Bank", "http", "127.0.0.1", "8123", "0"}, New String() {.AcServerConnectionName, .AcServerProtocol, .AcServerIPHost, .AcServerPort, .AcServerSequenceNo})
                 Assert.Equal(New String() {"i-Bank", "IBANK", "ADMIN", "admin"}, New String() {.LastAcServerConnectionName, .LastDatabaseName, .LastUserName, .LastPassword})
                 Assert.True(.IsRememberLastLogin)
@@ -31,13 +35,24 @@ Public Class CoreRulesTests
 
     <Fact>
     Public Sub GenerateScriptFormatsEachParameterType()
-        Dim Cmd As New SmartCommand("Select * From T Where A = @A#s And B = @B#n And C = @C#d And D = @D#t And E = @E#d")
+        Dim Cmd As New SmartCommand("Select * From T Where A = @A#s And B = @B#n And C = @C#d And D = @D#t And E = @E#d And F = @F#n And G = @G#n")
         Cmd.SetParameter("A", "O'Brien")
         Cmd.SetParameter("B", "12.5")
         Cmd.SetParameter("C", New DateTime(2026, 3, 4, 5, 6, 7))
         Cmd.SetParameter("D", New DateTime(2026, 3, 4, 5, 6, 7))
         Cmd.SetParameter("E", "")
-        Assert.Equal("Select * From T Where A = 'O''Brien' And B = 12.5 And C = '2026-03-04' And D = '2026-03-04 05:06:07' And E = NULL", Cmd.GenerateScript(Cmd.SQL))
+        Cmd.SetParameter("F", "")
+        Dim OldCulture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+            Cmd.SetParameter("G", 2.5)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = OldCulture
+        End Try
+        Assert.Equal("Select * From T Where A = 'O''Brien' And B = 12.5 And C = '2026-03-04' And D = '2026-03-04 05:06:07' And E = NULL And F = NULL And G = 2.5", Cmd.GenerateScript(Cmd.SQL))
+        Using Answer As New MessageBoxAnswer(DialogResult.OK)
+            Assert.Throws(Of FormatException)(Sub() Cmd.SetParameter("B", "twelve"))
+        End Using
     End Sub
 
     <Fact>

@@ -105,8 +105,13 @@ Public Class MainWindowTests
 
                 Using Answer As New MessageBoxAnswer(DialogResult.OK)
                     SetupTests.ClickHandler(Screen, "btnSummit_Click")
-                    Assert.Equal(New String() {"Register: Please input for description of Client Socket ID."}, Answer.Messages.ToArray())
+                    Assert.Equal(New String() {"Register: Please input for description of socket."}, Answer.Messages.ToArray())
+                    Screen.txtAcClientSocketID.EditValue = Nothing
+                    Screen.txtAcClientSocketDesc.Text = "Front counter"
+                    SetupTests.ClickHandler(Screen, "btnSummit_Click")
+                    Assert.Equal("Register: Please input for Client Socket ID.", Answer.Messages(1))
                 End Using
+                Screen.txtAcClientSocketID.EditValue = Id
 
                 Screen.txtAcClientSocketDesc.Text = "Front counter"
                 Screen.cboAcLocation.SelectedIndex = 0
@@ -125,6 +130,12 @@ Public Class MainWindowTests
                 Using Answer As New MessageBoxAnswer(DialogResult.OK)
                     SetupTests.ClickHandler(Again, "btnSummit_Click")
                     Assert.Equal(New String() {String.Format("Register: Client Socket ID: {0} already exists. Please use another ID.", Id)}, Answer.Messages.ToArray())
+                End Using
+                Main.PerformSignOut()
+                Again.txtAcClientSocketID.EditValue = "Offline" & Id
+                Using Answer As New MessageBoxAnswer(DialogResult.Yes)
+                    SetupTests.ClickHandler(Again, "btnSummit_Click")
+                    Assert.StartsWith("Check Client Socket ID Is Exists: ", Answer.Messages.Single())
                 End Using
             End Using
         End Using

@@ -115,6 +115,27 @@ Public Class SyncTests
             End Using
             Assert.Contains("Failed", RegisteredSocket.Column("Select SyncStatus From AcClientSocketSQLSyncAsProcessLog Where AcClientSocketSQLID = @ID#s", Id))
             Assert.Empty(RegisteredSocket.Column("Select SyncDate From AcClientSocketSQLSyncAs Where AcClientSocketSQLID = @ID#s And SyncDate Is Not Null", Id))
+
+            SmartSQLClient.ReInitInstance()
+            Using Supplier As New sql90020SyncSupplier
+                SmartClientEmbeddedDB.Instance.AcClientSocketID = "NoSuchSocket"
+                RunOnNextTick(Supplier, "btnUpdate_Click")
+                SmartClientEmbeddedDB.Instance.AcClientSocketID = Id
+                Assert.Equal(SmartSyncControl.ProcessStatusEnum.Failed, Supplier.ProcessStatus)
+                Assert.True(Supplier.ProcessNextRunTime > Now)
+            End Using
+
+            StandInServers.Execute("IBANK", "Update StandInProcedure Set ProcedureName = 'pfOffLine' Where ProcedureName = 'pfSetAcClientSocketSQLSyncAsProcessLog'")
+            Try
+                For Each Control As SmartSyncControlBase In New SmartSyncControlBase() {New sql90010SyncPaymentVoucher, New sql90020SyncSupplier}
+                    RunOnNextTick(Control, "btnUpdate_Click")
+                    Assert.Equal(SmartSyncControl.ProcessStatusEnum.Failed, Control.ProcessStatus)
+                    Assert.Contains("pfSetAcClientSocketSQLSyncAsProcessLog", Control.ProcessLog.Text)
+                    Control.Dispose()
+                Next
+            Finally
+                StandInServers.Execute("IBANK", "Update StandInProcedure Set ProcedureName = 'pfSetAcClientSocketSQLSyncAsProcessLog' Where ProcedureName = 'pfOffLine'")
+            End Try
         End Using
     End Sub
 
@@ -155,7 +176,7 @@ Public Class SyncTests
                 SmartUpdaterInfo.RegisterScript()
                 SmartUpdaterInfo.RegisterScript()
 
-                System.IO.File.WriteAllText(Script, "INSERT INTO NoSuchTable VALUES (1)" & vbLf)
+                System.IO.File.WriteAllText(Script, "INSERT INTO NoSuchTable VALUES (1)" & vbLf & "GO" & vbLf & "SELECT 1" & vbLf)
                 SmartUpdaterInfo.RunUpdateScript()
                 Assert.Equal(New Object() {"N", 1, "Y"}, StandInServers.Query("SMARTBIZ", Status).Rows(0).ItemArray)
                 Assert.Contains("NoSuchTable", StandInServers.Query("SMARTBIZ", "Select ErrorLog From AcICenterSmartSQLSocketUpdate").Rows(0)(0).ToString())
