@@ -248,6 +248,7 @@ Partial Public Class sql20030SetupConnection
             ' stores as AcCompanyID.
             Me.cboAcLocation.Properties.DataSource = smCmd.ExecuteDataTable(lstErrMsg)
             Me.cboAcLocation.Properties.DisplayMember = "AcCompanyID"
+            If lstErrMsg.Count > 0 Then Throw New Exception(lstErrMsg.Text)
             RefreshLabelStatus("Company list retrieved. Please choose your desired company for database synchronization.", True)
         Catch ex As Exception
             RefreshLabelStatus("Unable to retrieve company list from i-Center database. Please ensure you'd input correct information in Step 1.", False)
@@ -267,12 +268,16 @@ Partial Public Class sql20030SetupConnection
         Dim lstErrMsg00 As New SmartAccErrMsgList
         Dim dt00 As DataTable
         Try
-            ' Any returned row means the ID is already taken. If the lookup itself throws, the
-            ' error is shown and registration continues to the remaining checks.
+            ' Any returned row means the ID is already taken. If the lookup itself fails, the
+            ' error is shown and registration stops.
             smCmd00 = New SmartCommand("Select 1 As Record From AcClientSocketSQL Where AcClientSocketSQLID = @AcClientSocketSQLID#s")
             With smCmd00
                 .SetParameter("AcClientSocketSQLID", Me.txtAcClientSocketID.EditValue.ToString)
                 dt00 = .ExecuteDataTable(lstErrMsg00)
+                If lstErrMsg00.Count > 0 Then
+                    MessageBox.Show(lstErrMsg00.Text, "Check Client Socket ID Is Exists", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
+                End If
                 If dt00.Rows.Count > 0 Then
                     MessageBox.Show(String.Format("Client Socket ID: {0} already exists. Please use another ID.", Me.txtAcClientSocketID.EditValue), "Register", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Exit Sub
@@ -281,6 +286,7 @@ Partial Public Class sql20030SetupConnection
         Catch ex As Exception
             lstErrMsg00.Add(ex.ToString)
             MessageBox.Show(lstErrMsg00.Text, "Check Client Socket ID Is Exists", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
 
         If Me.txtAcClientSocketDesc.Text = String.Empty Then
@@ -322,8 +328,13 @@ Partial Public Class sql20030SetupConnection
                     .SetParameter("AcClientSocketSQLID", Me.txtAcClientSocketID.EditValue.ToString)
                     .ExecuteNonQueryCommand(lstErrorMessage)
                 End With
+                If lstErrorMessage.Count > 0 Then
+                    RefreshLabelStatus(String.Format("Register Client Socket ID: {0} failed. Please retry.", Me.txtAcClientSocketID.EditValue), False)
+                    MessageBox.Show(String.Format("Register Client Socket ID: {0} failed." & vbNewLine & vbNewLine & "{1}", Me.txtAcClientSocketID.EditValue, lstErrorMessage.Text), "Register", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Exit Sub
+                End If
 
-                ' The local registration is written only if neither server call threw. Until then
+                ' The local registration is written only if neither server call failed. Until then
                 ' VerifyStep3 does not pass.
                 SmartClientEmbeddedDB.Instance().WritePropertyClientSocketRegistrationDetail(Me.txtAcClientSocketID.Text, Me.txtAcClientSocketDesc.Text, Me.cboAcLocation.Text)
                 SmartClientEmbeddedDB.Instance.RefreshProperty()
@@ -333,7 +344,7 @@ Partial Public Class sql20030SetupConnection
                 lstErrorMessage.Add(ex.ToString)
                 If lstErrorMessage.Count > 0 Then
                     RefreshLabelStatus(String.Format("Register Client Socket ID: {0} failed. Please retry.", Me.txtAcClientSocketID.EditValue), False)
-                    MessageBox.Show(String.Format("Register Client Socket ID: {0} failed." & vbNewLine & vbNewLine & lstErrorMessage.Text, Me.txtAcClientSocketID.EditValue), "Register", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(String.Format("Register Client Socket ID: {0} failed." & vbNewLine & vbNewLine & "{1}", Me.txtAcClientSocketID.EditValue, lstErrorMessage.Text), "Register", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 End If
             End Try

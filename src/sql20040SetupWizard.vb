@@ -425,7 +425,7 @@ Public Class sql20040SetupWizard
                 ' are written only when the list is empty.
                 If serrList.Count > 0 Then
                     RefreshLabelStatus(String.Format("Register Client Socket ID: {0} failed. Please retry.", Me.txtAcClientSocketID.EditValue), False)
-                    MessageBox.Show(String.Format("Register Client Socket ID: {0} failed." & vbCrLf & vbCrLf & serrList.Text, Me.txtAcClientSocketID.EditValue), "Register", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(String.Format("Register Client Socket ID: {0} failed." & vbCrLf & vbCrLf & "{1}", Me.txtAcClientSocketID.EditValue, serrList.Text), "Register", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
 
@@ -439,7 +439,7 @@ Public Class sql20040SetupWizard
                 serrList.Add(ex.ToString)
                 If serrList.Count > 0 Then
                     RefreshLabelStatus(String.Format("Register Client Socket ID: {0} failed. Please retry.", Me.txtAcClientSocketID.EditValue), False)
-                    MessageBox.Show(String.Format("Register Client Socket ID: {0} failed." & vbCrLf & vbCrLf & serrList.Text, Me.txtAcClientSocketID.EditValue), "Register", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show(String.Format("Register Client Socket ID: {0} failed." & vbCrLf & vbCrLf & "{1}", Me.txtAcClientSocketID.EditValue, serrList.Text), "Register", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             End Try
         End If

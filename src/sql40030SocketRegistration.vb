@@ -17,7 +17,7 @@ Public Class sql40030SocketRegistration
 
         'Checking
         If Trim(txtAcClientSocketID.Text) = String.Empty Then
-            MessageBox.Show("Please input for Client Socket ID.", "Register", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+            MessageBox.Show("Please input for description of Client Socket ID.", "Register", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             txtAcClientSocketID.Focus()
             Return
         End If

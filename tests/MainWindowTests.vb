@@ -109,7 +109,7 @@ Public Class MainWindowTests
                     Screen.txtAcClientSocketID.EditValue = Nothing
                     Screen.txtAcClientSocketDesc.Text = "Front counter"
                     SetupTests.ClickHandler(Screen, "btnSummit_Click")
-                    Assert.Equal("Register: Please input for Client Socket ID.", Answer.Messages(1))
+                    Assert.Equal("Register: Please input for description of Client Socket ID.", Answer.Messages(1))
                 End Using
                 Screen.txtAcClientSocketID.EditValue = Id
 
@@ -131,12 +131,17 @@ Public Class MainWindowTests
                     SetupTests.ClickHandler(Again, "btnSummit_Click")
                     Assert.Equal(New String() {String.Format("Register: Client Socket ID: {0} already exists. Please use another ID.", Id)}, Answer.Messages.ToArray())
                 End Using
-                Main.PerformSignOut()
-                Again.txtAcClientSocketID.EditValue = "Offline" & Id
-                Using Answer As New MessageBoxAnswer(DialogResult.Yes)
-                    SetupTests.ClickHandler(Again, "btnSummit_Click")
-                    Assert.StartsWith("Check Client Socket ID Is Exists: ", Answer.Messages.Single())
-                End Using
+                StandInServers.Execute("IBANK", "Update StandInProcedure Set ProcedureName = 'pfOffLine' Where ProcedureName = 'pfGenAcClientSocketSQLSyncAs'")
+                Again.txtAcClientSocketID.EditValue = "Off" & Id.Substring(0, 8)
+                Again.cboAcLocation.SelectedIndex = 0
+                Try
+                    Using Answer As New MessageBoxAnswer(DialogResult.Yes)
+                        SetupTests.ClickHandler(Again, "btnSummit_Click")
+                        Assert.StartsWith(String.Format("Register: Register Client Socket ID: Off{0} failed.", Id.Substring(0, 8)), Answer.Messages.Last())
+                    End Using
+                Finally
+                    StandInServers.Execute("IBANK", "Update StandInProcedure Set ProcedureName = 'pfGenAcClientSocketSQLSyncAs' Where ProcedureName = 'pfOffLine'")
+                End Try
             End Using
         End Using
     End Sub

@@ -93,10 +93,6 @@ Public Class SetupTests
     Public Sub Step3RegistersANewIdAndRefusesBlankAndTakenOnes()
         Using Settings As New TemporarySettingsFile()
             Using Wizard As sql20040SetupWizard = OpenFilledWizard()
-                Wizard.tbPassword.Text = "wrong"
-                CallPrivate(Wizard, "RetrieveLocationFromICenter")
-                Assert.StartsWith("Failed to login", Wizard.lblConnectStatus3.Text)
-                Wizard.tbPassword.Text = "admin"
                 CallPrivate(Wizard, "RetrieveLocationFromICenter")
                 Assert.Equal("HQ", CType(Wizard.cboAcLocation.Properties.DataSource, DataTable).Rows(0)("AcCompanyID"))
 

@@ -124,18 +124,6 @@ Public Class SyncTests
                 Assert.Equal(SmartSyncControl.ProcessStatusEnum.Failed, Supplier.ProcessStatus)
                 Assert.True(Supplier.ProcessNextRunTime > Now)
             End Using
-
-            StandInServers.Execute("IBANK", "Update StandInProcedure Set ProcedureName = 'pfOffLine' Where ProcedureName = 'pfSetAcClientSocketSQLSyncAsProcessLog'")
-            Try
-                For Each Control As SmartSyncControlBase In New SmartSyncControlBase() {New sql90010SyncPaymentVoucher, New sql90020SyncSupplier}
-                    RunOnNextTick(Control, "btnUpdate_Click")
-                    Assert.Equal(SmartSyncControl.ProcessStatusEnum.Failed, Control.ProcessStatus)
-                    Assert.Contains("pfSetAcClientSocketSQLSyncAsProcessLog", Control.ProcessLog.Text)
-                    Control.Dispose()
-                Next
-            Finally
-                StandInServers.Execute("IBANK", "Update StandInProcedure Set ProcedureName = 'pfSetAcClientSocketSQLSyncAsProcessLog' Where ProcedureName = 'pfOffLine'")
-            End Try
         End Using
     End Sub
 

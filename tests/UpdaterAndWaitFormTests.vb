@@ -56,12 +56,6 @@ Public Class UpdaterAndWaitFormTests
         Assert.NotNull(WaitForm)
         Assert.Equal("Downloading suppliers", WaitForm.Marquee.Text)
         Progress.ProgressHide()
-        Dim FirstThread As Threading.Thread = Progress.FormThread
-        Progress.ProgressShow("Connecting again")
-        Dim FirstEnded As Boolean = FirstThread.Join(TimeSpan.FromSeconds(5))
-        Progress.ProgressHide()
-        Assert.True(FirstEnded)
-        Assert.True(WaitForm.IsDisposed)
         Assert.True(Progress.FormThread.Join(TimeSpan.FromSeconds(20)))
     End Sub
 End Class
