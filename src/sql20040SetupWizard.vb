@@ -368,7 +368,7 @@ Public Class sql20040SetupWizard
                     MessageBox.Show(serrList.Text, "Check Client Socket ID Is Exists", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
-                If serrList.Count = 0 And ds.Rows.Count > 0 Then
+                If ds.Rows.Count > 0 Then
                     MessageBox.Show(String.Format("Client Socket ID: {0} already exists. Please use another ID.", Me.txtAcClientSocketID.EditValue), "Register", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Exit Sub
                 End If
