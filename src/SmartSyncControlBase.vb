@@ -117,19 +117,19 @@ Public Class SmartSyncControlBase
             With New SmartCommand("exec pfGetAcClientSocketSQLSyncAsSetting @AcClientSocketID#s, @AcClientSocketSyncID#s")
                 .SetParameter("AcClientSocketID", SmartClientEmbeddedDB.Instance.AcClientSocketID)
                 .SetParameter("AcClientSocketSyncID", Me.AcClientSocketSyncID)
-                Dim iTableDest As DataTable
-                iTableDest = .ExecuteDataTable(ListErrMsg)
+                Dim dtSetting As DataTable
+                dtSetting = .ExecuteDataTable(ListErrMsg)
                 ' These defaults stay if no setting row comes back. The check box and spin edit
                 ' are only updated when a row exists.
                 Me.ProcessAutoRunEnabled = False
                 Me.ProcessAutoRunInMinute = 60
                 Me.ProcessTriggerMethod = ProcessTriggerMethodEnum.Auto
-                If Not iTableDest Is Nothing Then
-                    If iTableDest.Rows.Count > 0 Then
-                        Me.ProcessAutoRunEnabled = iTableDest.Rows(0).Item("SyncAutoRunEnabled").ToString.Equals("Y")
+                If Not dtSetting Is Nothing Then
+                    If dtSetting.Rows.Count > 0 Then
+                        Me.ProcessAutoRunEnabled = dtSetting.Rows(0).Item("SyncAutoRunEnabled").ToString.Equals("Y")
                         ' A null or non-numeric value throws here, and the error ends up in
                         ' ProcessLog.
-                        Me.ProcessAutoRunInMinute = Convert.ToInt32(iTableDest.Rows(0).Item("SyncAutoRunInMinute"))
+                        Me.ProcessAutoRunInMinute = Convert.ToInt32(dtSetting.Rows(0).Item("SyncAutoRunInMinute"))
                         Me.chkSyncAutoRunEnabled.Checked = Me.ProcessAutoRunEnabled
                         Me.txtSyncAutoRunInMinute.EditValue = Me.ProcessAutoRunInMinute
                     End If
@@ -194,15 +194,15 @@ Public Class SmartSyncControlBase
     End Sub
 
     Private Sub btnProcessState_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProcessState.Click
-        Using frmMain As sql20020ProcessLog = New sql20020ProcessLog
+        Using frmProcessLog As sql20020ProcessLog = New sql20020ProcessLog
             ' A failed run shows the raw error log, and a successful one shows the elapsed-time
             ' detail.
             If Me.ProcessStatus = ProcessStatusEnum.Failed Then
-                frmMain.mmLog.Text = Me.ProcessLog.Text
+                frmProcessLog.mmLog.Text = Me.ProcessLog.Text
             Else
-                frmMain.mmLog.Text = Me.ProcessLogDetail
+                frmProcessLog.mmLog.Text = Me.ProcessLogDetail
             End If
-            frmMain.ShowDialog()
+            frmProcessLog.ShowDialog()
         End Using
     End Sub
 

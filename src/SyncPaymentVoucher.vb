@@ -17,7 +17,7 @@ Public Class SyncPaymentVoucher
     Sub SynchronizeData(ByVal pbarMaster As DevExpress.XtraEditors.ProgressBarControl, ByRef eRscMaster As SmartAccErrMsgList)
         pbarMaster.Position = 0
         Try
-            Dim dtServerData As DataTable
+            Dim dtServerDataM As DataTable
             Dim dtServerDataD As DataTable
 
             ' The filter admits type O only with a PayeeID or a CardID, and type S only with a
@@ -28,7 +28,7 @@ Public Class SyncPaymentVoucher
                                                "FROM AcSPM " &
                                                "WHERE (PayType='I.B.G' OR PayType='T.T.') AND CreateDate>@LastSyncDate#t AND ((Type = 'O' AND (ISNULL(PayeeID, '') <>'' OR ISNULL(CardID,'') <> '')) OR (TYPE='S' AND ISNULL(CardID, '') <> ''))")
             cmdSelectServerDataM.SetParameter("LastSyncDate", Me.GetLastSyncDateByType(SmartSyncControl.AcClientSocketSyncIDEnum.PaymentVoucher))
-            dtServerData = cmdSelectServerDataM.ExecuteDataTable(eRscMaster)
+            dtServerDataM = cmdSelectServerDataM.ExecuteDataTable(eRscMaster)
 
             Dim cmdSelectServerDataD As New SmartSQLClientCommand("" &
                                               "SELECT a.DocumentNo,a.ItemNo,a.Counter,a.MatchDocument,a.MatchDate,a.AppliedAmount,a.CreateBy,a.CreateDate,a.EditBy,a.EditDate, a.Account, a.Department, a.Notes, ISNULL(a.fLocalGSTAmt, 0) AS fLocalGSTAmt, a.IsGstTaxExc " &
@@ -39,13 +39,13 @@ Public Class SyncPaymentVoucher
 
             ' The bar takes one step per voucher. Position moves before the voucher is written, so
             ' the bar reaches the maximum when the last voucher starts.
-            pbarMaster.Properties.Maximum = dtServerData.Rows.Count
+            pbarMaster.Properties.Maximum = dtServerDataM.Rows.Count
 
             ' Nothing is written if either server query reported an error.
             If eRscMaster.Count = 0 Then
 
 
-                For Each Row As DataRow In dtServerData.Rows
+                For Each Row As DataRow In dtServerDataM.Rows
                     pbarMaster.Position = pbarMaster.Position + 1
                     Application.DoEvents()
 
@@ -130,9 +130,9 @@ Public Class SyncPaymentVoucher
                     Next
                     sb.AppendLine("COMMIT")
 
-                    Dim cmdExcScriptLog As New SmartCommand(sb.ToString)
+                    Dim cmdExecScript As New SmartCommand(sb.ToString)
                     ' The whole voucher is sent as one batch, from BEGIN TRAN to COMMIT.
-                    cmdExcScriptLog.ExecuteNonQueryCommand(eRscMaster)
+                    cmdExecScript.ExecuteNonQueryCommand(eRscMaster)
 
                 Next Row
             End If

@@ -43,29 +43,29 @@ Public Class SyncSupplier
                 sSqlSup.AppendLine("Select Code,Name,Cfg,SupplierTermID,Currency,CardGroup,Address1,Address2,Address3,Address4,Tel1,Tel2,Fax,PostCode,Contact1,Contact2,Email,Homepage,Active,CreateBy,CreateDate,EditBy,EditDate, Type From AcCard Where Code Is Not Null And Type<>'C' And EditDate > @LastSycnDate#t")
                 sSqlPayee.AppendLine("Select * From AcPayee Where Code Is Not Null And EditDate > @LastSycnDate#t")
             End If
-            Dim sc As New SmartSQLClientCommand(sSqlSup.ToString())
+            Dim scSup As New SmartSQLClientCommand(sSqlSup.ToString())
             If Me.IsFreshDownloadAll = False Then
                 ' All four queries take the Supplier sync date, so groups, terms and payees share
                 ' one cutoff with suppliers. SetParameter takes the bare name, without the @ and
                 ' the #t suffix used in the SQL text.
-                sc.SetParameter("LastSycnDate", Me.GetLastSyncDateByType(SmartSyncControl.AcClientSocketSyncIDEnum.Supplier))
+                scSup.SetParameter("LastSycnDate", Me.GetLastSyncDateByType(SmartSyncControl.AcClientSocketSyncIDEnum.Supplier))
             End If
-            Dim sc1 As New SmartSQLClientCommand(sSqlGP.ToString())
+            Dim scGP As New SmartSQLClientCommand(sSqlGP.ToString())
             If Me.IsFreshDownloadAll = False Then
-                sc1.SetParameter("LastSycnDate", Me.GetLastSyncDateByType(SmartSyncControl.AcClientSocketSyncIDEnum.Supplier))
+                scGP.SetParameter("LastSycnDate", Me.GetLastSyncDateByType(SmartSyncControl.AcClientSocketSyncIDEnum.Supplier))
             End If
             Dim scTerm As New SmartSQLClientCommand(sSqlTerm.ToString())
             If Me.IsFreshDownloadAll = False Then
                 scTerm.SetParameter("LastSycnDate", Me.GetLastSyncDateByType(SmartSyncControl.AcClientSocketSyncIDEnum.Supplier))
             End If
-            Dim scPayer As New SmartSQLClientCommand(sSqlPayee.ToString())
+            Dim scPayee As New SmartSQLClientCommand(sSqlPayee.ToString())
             If Me.IsFreshDownloadAll = False Then
-                scPayer.SetParameter("LastSycnDate", Me.GetLastSyncDateByType(SmartSyncControl.AcClientSocketSyncIDEnum.Supplier))
+                scPayee.SetParameter("LastSycnDate", Me.GetLastSyncDateByType(SmartSyncControl.AcClientSocketSyncIDEnum.Supplier))
             End If
 
             'SUPPLIER GROUP
             Dim dtSupGroup As DataTable
-            dtSupGroup = sc1.ExecuteDataTable(eRscMaster)
+            dtSupGroup = scGP.ExecuteDataTable(eRscMaster)
             For Each aRow As DataRow In dtSupGroup.Rows
                 pbarMaster.Position += 1
                 ' This loop runs on the UI thread. DoEvents lets the form repaint the bar between
@@ -103,16 +103,16 @@ Public Class SyncSupplier
             Next
 
             'Supplier
-            Dim dt As DataTable
-            dt = sc.ExecuteDataTable(eRscMaster)
-            pbarMaster.Properties.Maximum = dtSupGroup.Rows.Count + dtTerm.Rows.Count + dt.Rows.Count
-            For Each aRow In dt.Rows
+            Dim dtSup As DataTable
+            dtSup = scSup.ExecuteDataTable(eRscMaster)
+            pbarMaster.Properties.Maximum = dtSupGroup.Rows.Count + dtTerm.Rows.Count + dtSup.Rows.Count
+            For Each aRow In dtSup.Rows
                 pbarMaster.Position += 1
                 Application.DoEvents()
                 Dim cmd As New SmartCommand("exec dbo.pfSycnAcSupplier @Code#s, @Name#s, @AcCompanyID#s, @SupplierTermID#s,@Currency#s,@CardGroup#s,@Address1#s, @Address2#s, @Address3#s, @Address4#s,@Tel1#s, @Tel2#s, @Fax#s, @PostCode#s, @Contact1#s, @Contact2#s, @Email#s, @Homepage#s,@Active#s, @CreateBy#s, @CreateDate#t, @EditBy#s, @EditDate#t, @Type#s")
                 cmd.SetParameter("Code", aRow("Code").ToString())
                 cmd.SetParameter("Name", aRow("Name").ToString())
-                cmd.SetParameter("AcCompanyID", strCompanyID.ToString)
+                cmd.SetParameter("AcCompanyID", strCompanyID)
                 cmd.SetParameter("SupplierTermID", aRow("SupplierTermID").ToString())
                 ' Every supplier is stored with currency MYR and group NA, whatever the source row
                 ' holds.
@@ -141,7 +141,7 @@ Public Class SyncSupplier
 
             'Payee
             Dim dtPayee As DataTable
-            dtPayee = scPayer.ExecuteDataTable(eRscMaster)
+            dtPayee = scPayee.ExecuteDataTable(eRscMaster)
             pbarMaster.Properties.Maximum += dtPayee.Rows.Count
             For Each aRow As DataRow In dtPayee.Rows
                 pbarMaster.Position += 1
@@ -152,7 +152,7 @@ Public Class SyncSupplier
 
                 cmd.SetParameter("AcSupplierID", aRow.Item("Code").ToString)
                 cmd.SetParameter("AcSupplierName", aRow.Item("Name").ToString)
-                cmd.SetParameter("AcCompanyID", strCompanyID.ToString)
+                cmd.SetParameter("AcCompanyID", strCompanyID)
                 cmd.SetParameter("AcTermID", "CASH")
                 cmd.SetParameter("AcCurrencyID", "MYR")
                 cmd.SetParameter("AcSupGroupID", "NA")

@@ -12,7 +12,7 @@ Public Class sql40040DownloadUpload
 
     End Sub
 
-    Private Sub cli40040DownloadUpload_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub sql40040DownloadUpload_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' The designer can raise Load, so settings are not loaded there.
         If Me.DesignMode Then Exit Sub
         Call InitSynchronize()

@@ -29,13 +29,12 @@ Public Class sql90010SyncPaymentVoucher
 		' Taken before the sync so the logged start-to-end span covers it.
 		Dim srStartTime As Date = Now
 
-		Dim slTable As New SyncPaymentVoucher(Me.ProcessIsDownloadAll)
-		slTable.SynchronizeData(pbarMaster, Me.ProcessLog)
+		Dim oSyncPaymentVoucher As New SyncPaymentVoucher(Me.ProcessIsDownloadAll)
+		oSyncPaymentVoucher.SynchronizeData(pbarMaster, Me.ProcessLog)
 
-		Dim lmErrMsgList As New SmartAccErrMsgList : Dim lmCmd As SmartCommand
+		Dim lmErrMsgList As New SmartAccErrMsgList
         Try
-            lmCmd = New SmartCommand("exec pfSetAcClientSocketSQLSyncAsProcessLog @AcClientSocketID#s, @AcClientSocketSyncID#s, @SyncDate#d, @SyncStartTime#t, @SyncEndTime#t, @SyncStatus#s, @SyncTriggerMethod#s, @SyncLog#s ")
-            With lmCmd
+            With New SmartCommand("exec pfSetAcClientSocketSQLSyncAsProcessLog @AcClientSocketID#s, @AcClientSocketSyncID#s, @SyncDate#d, @SyncStartTime#t, @SyncEndTime#t, @SyncStatus#s, @SyncTriggerMethod#s, @SyncLog#s ")
                 .SetParameter("AcClientSocketID", SmartClientEmbeddedDB.Instance.AcClientSocketID)
                 .SetParameter("AcClientSocketSyncID", SmartSyncControl.AcClientSocketSyncIDEnum.PaymentVoucher.ToString)
                 ' Today is read after the sync, so a run from 23:58 to 00:03 logs the later date.

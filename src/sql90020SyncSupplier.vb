@@ -34,13 +34,12 @@ Public Class sql90020SyncSupplier
     Private Sub DownloadSupplier()
         Dim srStartTime As Date = Now
 
-        Dim slTable As New SyncSupplier(Me.ProcessIsDownloadAll)
-        slTable.SynchronizeData(pbarMaster, Me.ProcessLog)
+        Dim oSyncSupplier As New SyncSupplier(Me.ProcessIsDownloadAll)
+        oSyncSupplier.SynchronizeData(pbarMaster, Me.ProcessLog)
 
-        Dim lmErrMsgList As New SmartAccErrMsgList : Dim lmCmd As SmartCommand
+        Dim lmErrMsgList As New SmartAccErrMsgList
         Try
-            lmCmd = New SmartCommand("exec pfSetAcClientSocketSQLSyncAsProcessLog @AcClientSocketID#s, @AcClientSocketSyncID#s, @SyncDate#d, @SyncStartTime#t, @SyncEndTime#t, @SyncStatus#s, @SyncTriggerMethod#s, @SyncLog#s ")
-            With lmCmd
+            With New SmartCommand("exec pfSetAcClientSocketSQLSyncAsProcessLog @AcClientSocketID#s, @AcClientSocketSyncID#s, @SyncDate#d, @SyncStartTime#t, @SyncEndTime#t, @SyncStatus#s, @SyncTriggerMethod#s, @SyncLog#s ")
                 .SetParameter("AcClientSocketID", SmartClientEmbeddedDB.Instance.AcClientSocketID)
                 .SetParameter("AcClientSocketSyncID", SmartSyncControl.AcClientSocketSyncIDEnum.Supplier.ToString)
                 ' Today is read after the sync, so a run from 23:58 to 00:03 logs the later date.
