@@ -110,15 +110,15 @@ Public Class sql00000
                     txtTest01_iCenterConnection.SelectedIndex = 0
                     Me.lblConnectDatabase.Visible = False
 
-                    Dim sPOSCounterDownload As String = SmartSQLClient.Instance.GetPOSCounterDownload
+                    SmartSQLClient.Instance.GetPOSCounterDownload()
                     SmartSQLClient.Instance.GetSmartSQLSysParam()
                     ' While the download/upload screen is open, a tick only renews the login. It
                     ' does not check registration again or reopen the screen.
                     If sql40040DownloadUpload.IsFormOpened = False Then
-                        Dim sSQLCommand As New SmartCommand("Select 1 as rCount From AcClientSocketSQL Where AcClientSocketSQLID=@AcClientSocketSQLID#s")
+                        Dim smCmd As New SmartCommand("Select 1 as rCount From AcClientSocketSQL Where AcClientSocketSQLID=@AcClientSocketSQLID#s")
                         Dim SmartAccErrMsgList As New SmartAccErrMsgList
-                        sSQLCommand.SetParameter("AcClientSocketSQLID", Me.txtAcClientSocketID.Text)
-                        Dim DT As DataTable = sSQLCommand.ExecuteDataTable(SmartAccErrMsgList)
+                        smCmd.SetParameter("AcClientSocketSQLID", Me.txtAcClientSocketID.Text)
+                        Dim DT As DataTable = smCmd.ExecuteDataTable(SmartAccErrMsgList)
 
 
                         ' No row means the server does not know this client socket ID. The method

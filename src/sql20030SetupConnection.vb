@@ -363,23 +363,17 @@ Partial Public Class sql20030SetupConnection
 
 #Region "Smart Client Setup Verification"
     Private Function VerifyStep1() As Boolean
-        Dim result As Boolean = False
-        result = PerformLogin()
-        Return result
+        Return PerformLogin()
     End Function
 
     Private Function VerifyStep2() As Boolean
-        Dim result As Boolean = False
-        result = TestPOSDatabaseConnection()
-        Return result
+        Return TestPOSDatabaseConnection()
     End Function
 
     Private Function VerifyStep3() As Boolean
-        Dim result As Boolean = False
         ' Step 3 passes once a client socket ID is stored in the local settings. No server query
         ' is made here.
-        result = Not SmartClientEmbeddedDB.Instance().AcClientSocketID = String.Empty
-        Return result
+        Return Not SmartClientEmbeddedDB.Instance().AcClientSocketID = String.Empty
     End Function
 
     Private Sub btnVerify_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnVerify.Click

@@ -194,10 +194,10 @@ Public Class sql20040SetupWizard
 
         Try
 
-            Dim Smart As New SmartAccLibrary.SmartAcc.Security.SmartAccSecurity(SmartAccLibrary.SmartAccSecureKey.SmartTripleDesKey, SmartAccLibrary.SmartAccSecureKey.SmartTripleDesIV)
+            Dim Security As New SmartAccLibrary.SmartAcc.Security.SmartAccSecurity(SmartAccLibrary.SmartAccSecureKey.SmartTripleDesKey, SmartAccLibrary.SmartAccSecureKey.SmartTripleDesIV)
             ' Login receives the password lower-cased and encrypted, never as typed. The text box
             ' also forces lower case, so both places must stay in step.
-            If Not SmartConnectionLib.Instance.SmartLoginService.Login(tbUserName.Text, Smart.Encrypt(tbPassword.Text.ToLower), cbDatabase.Text, SmartConnectionLib.Instance.SmartUserInfo) Then
+            If Not SmartConnectionLib.Instance.SmartLoginService.Login(tbUserName.Text, Security.Encrypt(tbPassword.Text.ToLower), cbDatabase.Text, SmartConnectionLib.Instance.SmartUserInfo) Then
                 RefreshLabelStatus("Failed to login to i-Bank Database. Please input correct user name and password.", False)
                 Return False
             End If
@@ -205,7 +205,7 @@ Public Class sql20040SetupWizard
             RefreshLabelStatus("Successfully to login to i-Bank Database.", True)
             bReturn = True
 
-        Catch ex2 As Exception
+        Catch ex As Exception
             ' Any exception, such as no reachable server, lands here. The method returns False
             ' instead of throwing.
             RefreshLabelStatus("Failed to login to i-Bank Database. Please make sure all information had been input in Step 1.", False)
@@ -328,8 +328,8 @@ Public Class sql20040SetupWizard
         Try
             If Not PerformLogin() Then Return
 
-            Dim cmbSC As New SmartCommand("Select a.AcCompanyID, a.AcCompanyName From AcCompany a")
-            cboAcLocation.Properties.DataSource = cmbSC.ExecuteDataTable(serrList)
+            Dim smCmd As New SmartCommand("Select a.AcCompanyID, a.AcCompanyName From AcCompany a")
+            cboAcLocation.Properties.DataSource = smCmd.ExecuteDataTable(serrList)
             cboAcLocation.Properties.DisplayMember = "AcCompanyID"
 
             If serrList.Count > 0 Then Throw New Exception(serrList.Text)
@@ -345,7 +345,7 @@ Public Class sql20040SetupWizard
 
         Dim serrList As New SmartAccErrMsgList
         Dim cmdGetClientSocketID As SmartCommand
-        Dim ds As DataTable
+        Dim dt As DataTable
         Dim cmd As SmartCommand
 
         ' Blank or whitespace-only IDs are rejected. The designer limits the box to 20 characters.
@@ -361,22 +361,22 @@ Public Class sql20040SetupWizard
             cmdGetClientSocketID = New SmartCommand("Select 1 As Record From AcClientSocketSQL Where AcClientSocketSQLID = @AcClientSocketSQLID#s")
             With cmdGetClientSocketID
                 .SetParameter("AcClientSocketSQLID", Me.txtAcClientSocketID.EditValue.ToString)
-                ds = .ExecuteDataTable(serrList)
+                dt = .ExecuteDataTable(serrList)
                 ' Registration stops here when the check fails, with its error shown, or when it
                 ' found a row.
                 If serrList.Count > 0 Then
                     MessageBox.Show(serrList.Text, "Check Client Socket ID Is Exists", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
-                If ds.Rows.Count > 0 Then
+                If dt.Rows.Count > 0 Then
                     MessageBox.Show(String.Format("Client Socket ID: {0} already exists. Please use another ID.", Me.txtAcClientSocketID.EditValue), "Register", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Exit Sub
                 End If
             End With
             cmdGetClientSocketID = Nothing
 
-        Catch ex2 As Exception
-            serrList.Add(ex2.ToString)
+        Catch ex As Exception
+            serrList.Add(ex.ToString)
             MessageBox.Show(serrList.Text, "Check Client Socket ID Is Exists", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
@@ -457,32 +457,20 @@ Public Class sql20040SetupWizard
 
     Private Function VerifyStep1() As Boolean
 
-        Dim bResult As Boolean = False
-
-        bResult = PerformLogin()
-
-        Return bResult
+        Return PerformLogin()
 
     End Function
 
     Private Function VerifyStep2() As Boolean
 
-        Dim bResult As Boolean = False
-
-        bResult = TestPOSDatabaseConnection()
-
-        Return bResult
+        Return TestPOSDatabaseConnection()
 
     End Function
 
     Private Function VerifyStep3() As Boolean
 
-        Dim bResult As Boolean = False
-
         ' Step 3 checks only that an ID is saved locally; it does not query the server.
-        bResult = Not SmartClientEmbeddedDB.Instance.AcClientSocketID = String.Empty
-
-        Return bResult
+        Return Not SmartClientEmbeddedDB.Instance.AcClientSocketID = String.Empty
 
     End Function
 
@@ -543,13 +531,13 @@ Public Class sql20040SetupWizard
                 tableServers = servers.GetDataSources
 
                 Dim lst = New List(Of String)
-                For Each type As DataRow In tableServers.Rows
+                For Each drServer As DataRow In tableServers.Rows
                     ' A default instance has an empty InstanceName and is listed by server name
                     ' alone. Named ones are listed as server\instance.
-                    If String.IsNullOrEmpty(type("InstanceName").ToString) Then
-                        lst.Add(type("ServerName").ToString)
+                    If String.IsNullOrEmpty(drServer("InstanceName").ToString) Then
+                        lst.Add(drServer("ServerName").ToString)
                     Else
-                        lst.Add(type("ServerName") & "\" & type("InstanceName"))
+                        lst.Add(drServer("ServerName") & "\" & drServer("InstanceName"))
                     End If
                 Next
                 Me.cboSQLServerInstanceName.Properties.Items.AddRange(lst)
