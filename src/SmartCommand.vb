@@ -87,7 +87,6 @@ Public Class SmartCommand
         iLength = SqlString.Length
         Try
             For i = 0 To iLength - 1
-                Dim sToCompare As String = SqlString.Substring(i, 1)
 
 
                 If SqlString.Substring(i, 1) = startCharacter Then
@@ -147,7 +146,6 @@ Public Class SmartCommand
 
         Try
             For i = 0 To iLength - 1
-                Dim sToCompare As String = sTemp.Substring(i, 1)
 
 
                 If sTemp.Substring(i, 1) = StartChar Then

@@ -134,8 +134,7 @@ Public Class SmartUpdaterInfo
 
     ''' <summary>
     ''' Launch order: the fixed install path first, then the path stored in the embedded DB, then
-    ''' asking the user. An empty or missing stored path, including a Nothing value failing on
-    ''' ToString, ends in the file dialog. A failure in the dialog itself is shown as a message.
+    ''' asking the user. An empty or missing stored path ends in the file dialog. A failure in the dialog itself is shown as a message.
     ''' </summary>
     Public Shared Sub OpenSmartUpdater()
         ' Running copies are stopped first, so the new launch does not meet an instance that is
@@ -145,7 +144,7 @@ Public Class SmartUpdaterInfo
             Process.Start(SmartUpdaterPath, Instance.getProgramCommand)
         Catch ex As Exception
             Try
-                If SmartClientEmbeddedDB.Instance.retrieveSmartUpdaterPath().ToString() = String.Empty Then
+                If SmartClientEmbeddedDB.Instance.retrieveSmartUpdaterPath() = String.Empty Then
                     UpdateSmartUpdaterPath()
                 Else
                     Process.Start(SmartClientEmbeddedDB.Instance.retrieveSmartUpdaterPath(), Instance.getProgramCommand)
@@ -291,7 +290,7 @@ Public Class SmartUpdaterInfo
                         ' Only exactly empty pieces are skipped, such as the text before a GO on
                         ' the first line. A piece holding only whitespace or line breaks is still
                         ' sent.
-                        If sSql.ToString <> String.Empty Then
+                        If sSql <> String.Empty Then
                             Try
                                 ' Each batch's errors are added to ICenterErrMsgList, so the status
                                 ' written below counts every batch run.
@@ -332,16 +331,16 @@ Public Class SmartUpdaterInfo
 
             ' This script is not tracked in AcICenterSmartSQLSocketUpdate. It runs on every call
             ' when the file exists, and its errors are not written to the table.
-            Dim SmartSQLScriptFileName As String = System.IO.Path.GetDirectoryName(Instance.ProgramPath) + "\" + iCenterUpgradeScriptName.ToString
-            If System.IO.File.Exists(SmartSQLScriptFileName) Then
+            Dim ICenterScriptFileName As String = System.IO.Path.GetDirectoryName(Instance.ProgramPath) + "\" + iCenterUpgradeScriptName
+            If System.IO.File.Exists(ICenterScriptFileName) Then
 
-                Dim ICenterScript As String = System.IO.File.ReadAllText(SmartSQLScriptFileName)
+                Dim ICenterScript As String = System.IO.File.ReadAllText(ICenterScriptFileName)
                 Dim reg As New System.Text.RegularExpressions.Regex("^GO", System.Text.RegularExpressions.RegexOptions.Multiline Or System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 Dim lSplit() As String = reg.Split(ICenterScript)
                 Dim ICenterErrMsgList As New SmartAccErrMsgList
 
                 For Each sSql In lSplit
-                    If sSql.ToString <> String.Empty Then
+                    If sSql <> String.Empty Then
                         Try
                             ' This goes through SmartConnectionLib, not through SmartSQLClient as
                             ' the tracked scripts above do.

@@ -232,22 +232,22 @@ Public Class SmartSQLClient
     End Sub
 
     Public Sub GetiCenterAcSystem()
-        Dim cmdSmartSQLSysParam As SmartCommand
-        Dim dtSmartSQLSysParam As DataTable
+        Dim cmdiCenterAcSystem As SmartCommand
+        Dim dtiCenterAcSystem As DataTable
         Dim mi_objErrMsgList As SmartAccErrMsgList
 
-        cmdSmartSQLSysParam = New SmartCommand("Select SystemVersion + ' Build ' + SystemBuildNumber AS iCenterVersion, SmartSQLClientSocketCompatibleVersion From AcSystem NOLOCK")
+        cmdiCenterAcSystem = New SmartCommand("Select SystemVersion + ' Build ' + SystemBuildNumber AS iCenterVersion, SmartSQLClientSocketCompatibleVersion From AcSystem NOLOCK")
         mi_objErrMsgList = New SmartAccErrMsgList
-        dtSmartSQLSysParam = cmdSmartSQLSysParam.ExecuteDataTable(mi_objErrMsgList)
+        dtiCenterAcSystem = cmdiCenterAcSystem.ExecuteDataTable(mi_objErrMsgList)
         If mi_objErrMsgList.Count > 0 Then
             SmartUpdaterInfo.Instance().iCenterVersion = ""
             SmartUpdaterInfo.Instance().iCenterSocketCompatibleVersion = ""
         Else
             ' Unlike GetSmartSQLSysParam, an empty result keeps whatever iCenter values were set
             ' before.
-            If dtSmartSQLSysParam.Rows.Count > 0 Then
-                SmartUpdaterInfo.Instance().iCenterVersion = dtSmartSQLSysParam.Rows(0).Item("iCenterVersion")
-                SmartUpdaterInfo.Instance().iCenterSocketCompatibleVersion = dtSmartSQLSysParam.Rows(0).Item("SmartSQLClientSocketCompatibleVersion")
+            If dtiCenterAcSystem.Rows.Count > 0 Then
+                SmartUpdaterInfo.Instance().iCenterVersion = dtiCenterAcSystem.Rows(0).Item("iCenterVersion")
+                SmartUpdaterInfo.Instance().iCenterSocketCompatibleVersion = dtiCenterAcSystem.Rows(0).Item("SmartSQLClientSocketCompatibleVersion")
             End If
         End If
     End Sub
