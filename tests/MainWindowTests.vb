@@ -1,6 +1,6 @@
 ''' <summary>
-''' Jobs 1, 2, 4 and 6 through the main window, the program's default sql00000, and job 9's screens
-''' opened by name.
+''' Start, the tray, Download & Upload and the auto sign-in through the main window, the program's
+''' default sql00000, and the other screens opened by name.
 ''' </summary>
 <Collection("Program")>
 Public Class MainWindowTests

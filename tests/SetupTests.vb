@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Job 3: Setup Server Connection's wizard against the SQL Server and i-Bank stand-ins, through the
+''' Setup Server Connection's wizard against the SQL Server and i-Bank stand-ins, through the
 ''' wizard's own methods, with its message boxes answered.
 ''' </summary>
 <Collection("Program")>

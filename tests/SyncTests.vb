@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 5 and job 8: the supplier and payment voucher syncs as the sync controls run them, their
+''' The supplier and payment voucher syncs as the sync controls run them, their
 ''' settings and logs on the server, and the update scripts.
 ''' </summary>
 <Collection("Program")>

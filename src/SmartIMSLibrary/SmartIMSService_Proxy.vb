@@ -1,5 +1,5 @@
-' Client proxy for the i-Bank server's SmartIMSService (the generated RemObjects proxy the project
-' lacked): every ISmartIMSService call goes out through the message and channel it was made with.
+' Client proxy for the i-Bank server's SmartIMSService: every ISmartIMSService call goes out through
+' the message and channel it was made with.
 Imports RemObjects.SDK
 Imports RemObjects.SDK.Types
 Imports SmartIBankSQLClientSocket.SmartIMSLibrary

@@ -1,6 +1,6 @@
-' Client proxy for the i-Bank server's SmartMultiDBLoginService (the generated RemObjects proxy the
-' project lacked): Login, Logout, GetConnectionNames and GetDefaultConnectionName come from the
-' Data Abstract base proxy, GetConnectionString is added here.
+' Client proxy for the i-Bank server's SmartMultiDBLoginService: Login, Logout, GetConnectionNames
+' and GetDefaultConnectionName come from the Data Abstract base proxy, GetConnectionString is added
+' here.
 Imports RemObjects.SDK
 Imports RemObjects.DataAbstract.Server
 Imports SmartIBankSQLClientSocket.SmartIMSLibrary
