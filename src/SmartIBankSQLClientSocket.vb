@@ -134,7 +134,8 @@ Public Class SmartUpdaterInfo
 
     ''' <summary>
     ''' Launch order: the fixed install path first, then the path stored in the embedded DB, then
-    ''' asking the user. An empty or missing stored path ends in the file dialog. A failure in the dialog itself is shown as a message.
+    ''' asking the user. An empty or missing stored path ends in the file dialog. A failure in the
+    ''' dialog itself is shown as a message.
     ''' </summary>
     Public Shared Sub OpenSmartUpdater()
         ' Running copies are stopped first, so the new launch does not meet an instance that is
