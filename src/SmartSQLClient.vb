@@ -88,8 +88,7 @@ Public Class SmartSQLClient
     End Sub
 
     Public Shared Sub ReInitInstance()
-        If FInstance IsNot Nothing AndAlso FInstance.SmartSQLClientConnection IsNot Nothing Then FInstance.SmartSQLClientConnection.Dispose()
-        FInstance = New SmartSQLClient(SmartClientEmbeddedDB.Instance().POSDatabaseConnectionString)
+        ReInitInstance(SmartClientEmbeddedDB.Instance().POSDatabaseConnectionString)
     End Sub
 
     Public Function TestConnection() As Boolean
